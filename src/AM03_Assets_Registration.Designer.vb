@@ -1,0 +1,4 @@
+Partial Class AM03
+    Inherits System.Windows.Forms.Form
+
+End Class

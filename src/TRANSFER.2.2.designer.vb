@@ -1,0 +1,4 @@
+Partial Class TRANSFER
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class TRANSFER
+    Inherits System.Windows.Forms.Form
+
+End Class
