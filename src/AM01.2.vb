@@ -29,9 +29,9 @@ Partial Public Class AM01
 
         formDataClear()
 
-        ' Only the two database names listed here change the label; any other name leaves it as
-        ' designed.
-        If My.Settings.sqlDB = "LORROZA_ASSET" Then
+        ' A MySQL login never sets sqlDB, so its codes take "-". On SQL Server only the two
+        ' database names listed here change the label; any other name leaves it as designed.
+        If My.Settings.selectedServer <> "SQL Server" Or My.Settings.sqlDB = "LORROZA_ASSET" Then
             LabelControl2.Text = "-"
         ElseIf My.Settings.sqlDB = "LORROZA_ASSET_EV" Then
             LabelControl2.Text = "E"

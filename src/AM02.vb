@@ -68,6 +68,75 @@ Public Class AM02
             nextYearNum = yearInt
         End If
 
+        If My.Settings.selectedServer <> "SQL Server" Then
+            mysqlconn.Open()
+            Try
+                ' First run when no period was processed yet. btnProcess (MySQL) posts the month
+                ' after _month_no/_year_no, or the current month for "0"/"0": so Yes keeps the month
+                ' before the earliest buy month (e.g. 3/2023 gives "02"/"2023").
+                If _month_no.Trim.Equals("") Then
+                    Dim tempMessage As String = ""
+                    Dim tempMonthNoMin As String = ""
+                    Dim tempYearNoMin As String = ""
+                    Dim monYear As MySqlCommand = mysqlconn.CreateCommand
+                    monYear.CommandText = "SELECT MONTH(BUY_DATE) NEW_MONTH, YEAR(BUY_DATE) NEW_YEAR FROM ASSET_ITEM ORDER BY BUY_DATE ASC LIMIT 1"
+                    Dim monYearRs As MySqlDataReader = monYear.ExecuteReader()
+                    If monYearRs.Read Then
+                        tempMonthNoMin = monYearRs.Item("NEW_MONTH").ToString
+                        tempYearNoMin = monYearRs.Item("NEW_YEAR").ToString
+                    End If
+                    monYearRs.Close()
+                    tempMessage = "ไม่พบการประมวลผลใดๆก่อนหน้านี้ ระบบจึงจะทำการเริ่มต้นประมวลผลจาก" & vbNewLine
+                    tempMessage &= "เดือนและปีที่ซื้อของทรัพย์สิน ที่น้อยที่สุดในฐานข้อมูล ซึ่งก็คือเดือน " & tempMonthNoMin & " และปี " & tempYearNoMin & vbNewLine
+                    tempMessage &= "โดยระบบจะนำเอาทรัพย์สินที่ซื้อในเดือนและปีนี้มาเริ่มต้นคำนวณเป็นงวดแรก" & vbNewLine
+                    tempMessage &= "และการประมวลผลครั้งถัดไปก็จะเพิ่มขึ้นไปครั้งละ 1 เดือน" & vbNewLine & vbNewLine
+                    tempMessage &= "หากยอมรับการประมวลผลดังกล่าว กด Yes" & vbNewLine
+                    tempMessage &= "หากต้องการเริ่มงวดแรกจากเดือนและปีปัจจุบัน กด No"
+                    If g.sendYesNo(tempMessage) = Windows.Forms.DialogResult.Yes Then
+                        nextMonthNum = CInt(tempMonthNoMin)
+                        nextYearNum = CInt(tempYearNoMin)
+                        Dim before As Date = New Date(nextYearNum, nextMonthNum, 1).AddMonths(-1)
+                        _month_no = before.Month.ToString.PadLeft(2, "0")
+                        _year_no = before.Year.ToString.PadLeft(4, "0")
+                    Else
+                        _month_no = "0"
+                        _year_no = "0"
+                        nextMonthNum = Date.Now.Month
+                        nextYearNum = Date.Now.Year
+                    End If
+                End If
+
+                ' The assets DEPRECIATION_PROCESS picks (db/depreciation.sql), for the count shown.
+                Dim mycmd As MySqlCommand = mysqlconn.CreateCommand
+                mycmd.CommandText = " SELECT I.ASSET_CODE " & _
+                    " FROM ASSET_ITEM I " & _
+                    " LEFT JOIN ASSET_DEPRE_INFO AD ON I.ASSET_CODE = AD.ASSET_CODE " & _
+                    " WHERE ( " & _
+                    "   ( AD.DEPRE_DATE IS NULL " & _
+                    "     AND MONTH(COALESCE(I.INSTALL_DATE, I.BUY_DATE)) = ?P_BEGIN_MONTH " & _
+                    "     AND YEAR(COALESCE(I.INSTALL_DATE, I.BUY_DATE)) = ?P_BEGIN_YEAR ) " & _
+                    "   OR " & _
+                    "   ( AD.DEPRE_DATE IS NOT NULL " & _
+                    "     AND MONTH(AD.DEPRE_DATE) = ?P_MONTH " & _
+                    "     AND YEAR(AD.DEPRE_DATE) = ?P_YEAR ) " & _
+                    " ) " & _
+                    " AND I.ASSET_TYPE <> '1' " & _
+                    " AND I.STATUS = '0' "
+                mycmd.Parameters.AddWithValue("?P_MONTH", monthInt)
+                mycmd.Parameters.AddWithValue("?P_YEAR", yearInt)
+                mycmd.Parameters.AddWithValue("?P_BEGIN_MONTH", nextMonthNum)
+                mycmd.Parameters.AddWithValue("?P_BEGIN_YEAR", nextYearNum)
+                Dim myAdapter As New MySqlDataAdapter(mycmd)
+                DataTable1.Clear()
+                myAdapter.Fill(DataTable1)
+                lblStatus.Text = "มีรายการที่พร้อมประมวลผลทั้งหมด " & DataTable1.Rows.Count.ToString() & " รายการ"
+            Catch ex As Exception
+                g.sendError(ex.Message)
+            End Try
+            mysqlconn.Close()
+            Exit Sub
+        End If
+
         Dim cmd As SqlCommand
         Dim dr As SqlDataReader
         Dim sqlAdepter As SqlDataAdapter
@@ -432,6 +501,30 @@ Public Class AM02
                 g.sendError(ex.Message)
             Finally
                 sqlconn.Close()
+            End Try
+        Else
+            mysqlconn.Open()
+
+            Try
+                Dim cmd As MySqlCommand = mysqlconn.CreateCommand
+                cmd.CommandText = monthYearmySql
+                Dim rd As MySqlDataReader = cmd.ExecuteReader
+                If rd.Read Then
+                    _month = g.getMonthName(rd.Item("DEPRE_MONTH").ToString.PadLeft(2, "0"), "ENG")
+                    _month_no = rd.Item("DEPRE_MONTH").ToString.PadLeft(2, "0")
+                    _year = rd.Item("DEPRE_YEAR").ToString.PadLeft(4, "0")
+                    _year_no = rd.Item("DEPRE_YEAR").ToString.PadLeft(4, "0")
+                Else
+                    _month = "-"
+                    _month_no = ""
+                    _year = "-"
+                    _year_no = ""
+                End If
+                rd.Close()
+            Catch ex As Exception
+                g.sendError(ex.Message)
+            Finally
+                mysqlconn.Close()
             End Try
         End If
 

@@ -12,7 +12,7 @@ Partial Public Class AM03
     Private Sub AM03_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         main.mnuAM03.Enabled = True
         ' enableAllMenu is called after mnuAM03 is set, on every close.
-        enableAllMenu()
+        g.enableAllMenu()
     End Sub
 
 
@@ -24,9 +24,9 @@ Partial Public Class AM03
         ' selects MySQL. Only the chosen connection gets a connection string here, and both
         ' branches take it from getSqlConnectionString.
         If My.Settings.selectedServer = "SQL Server" Then
-            sqlconn.ConnectionString = getSqlConnectionString()
+            sqlconn.ConnectionString = d.getSqlConnectionString()
         Else
-            mysqlconn.ConnectionString = getSqlConnectionString()
+            mysqlconn.ConnectionString = d.getSqlConnectionString()
         End If
 
         ' Runs on every load, after the connection string has been assigned.

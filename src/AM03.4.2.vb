@@ -200,10 +200,12 @@ Partial Public Class AM03
 
 
                 Dim cmd2 As MySqlCommand = mysqlconn.CreateCommand
-                ' Unlike the SQL Server query, this one returns no BOY_AMOUNT or EOY_AMOUNT.
-                ' GridView1_FocusedRowChanged still reads both columns from depreHistTable.
+                ' BOY_AMOUNT and EOY_AMOUNT (read by GridView1_FocusedRowChanged and calAllDepre)
+                ' come from the history: the price less the years before, then less this year.
                 cmd2.CommandText = "SELECT H.ASSET_CODE, " & _
                                     " H.DEPRE_YEAR, " & _
+                                    " AI.CAL_PRICE - GET_PRE_DEPRE(H.ASSET_CODE, H.DEPRE_YEAR) BOY_AMOUNT, " & _
+                                    " AI.CAL_PRICE - GET_PRE_DEPRE(H.ASSET_CODE, H.DEPRE_YEAR) - H.ALL_DEPRE EOY_AMOUNT, " & _
                                     " H.JAN_DEPRE, " & _
                                     " H.FEB_DEPRE, " & _
                                     " H.MAR_DEPRE, " & _
@@ -221,6 +223,7 @@ Partial Public Class AM03
                                     " YEAR(I.DEPRE_DATE) LATEST_DEPRE_YEAR" & _
                                     " FROM ASSET_DEPRE_HISTORY H" & _
                                     " LEFT JOIN ASSET_DEPRE_INFO I ON H.ASSET_CODE = I.ASSET_CODE " & _
+                                    " LEFT JOIN ASSET_ITEM AI ON H.ASSET_CODE = AI.ASSET_CODE " & _
                                     " WHERE H.ASSET_CODE = ?P_ASSET_CODE " & _
                                     " ORDER BY H.DEPRE_YEAR ASC "
                 Dim adt As New MySqlDataAdapter

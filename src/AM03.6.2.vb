@@ -96,13 +96,14 @@ Partial Public Class AM03
 
                     '''''=================================================================================
                     '''''ปรับสถานะ
-                    If CDbl(tbxAssetLeftValue.Text) = CDbl(tbxScrapValue.Text) Then
+                    If CDbl(tbxAssetLeftValue.Text) = IIf(rdoScrapFlag.SelectedIndex = 0, CDbl(tbxScrapValue.Text), 0) Then
                         '''''หมดสภาพ
                         Dim sqlcomCheck As SqlCommand
                         ' The status is decided from the form's remaining value and scrap value,
                         ' not from row i, so every pass of the loop writes the same status.
-                        ' Remaining value exactly equal to scrap value sets '4'; any other value
-                        ' sets '0'.
+                        ' The remaining value (net price less depreciation) at the cap sets '4': the
+                        ' scrap value when scrap is included (IN), 0 when it is excluded (EX, net =
+                        ' price - scrap); any other value sets '0'.
                         sqlcomCheck = sqlconn.CreateCommand
                         sqlcomCheck.Transaction = sqltrans
                         sqlcomCheck.CommandText = "UPDATE ASSET_ITEM SET STATUS = '4' WHERE ASSET_CODE = @P_ASSET_CODE"
@@ -214,7 +215,7 @@ Partial Public Class AM03
 
                     '''''=================================================================================
                     '''''ปรับสถานะ
-                    If CDbl(tbxAssetLeftValue.Text) = CDbl(tbxScrapValue.Text) Then
+                    If CDbl(tbxAssetLeftValue.Text) = IIf(rdoScrapFlag.SelectedIndex = 0, CDbl(tbxScrapValue.Text), 0) Then
                         '''''หมดสภาพ
                         Dim mysqlcomCheck As MySqlCommand
                         mysqlcomCheck = mysqlconn.CreateCommand

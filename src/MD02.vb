@@ -363,9 +363,10 @@ Public Class MD02
             End If
 
             'Check result
-            If resultValue = "0" Then
+            If resultValue = "0" Or (My.Settings.selectedServer.ToUpper = "MYSQL" And resultValue <> "") Then
                 ' Delete succeeds only when the stored procedure returns exactly 0. Any other
                 ' value is passed to sendError, and the form and grid are left as they are.
+                ' MySQL's codes go on to their messages below.
                 success = True
             Else
                 g.sendError(resultValue)

@@ -294,9 +294,10 @@ Public Class MD03
             End Try
         End If
 
-        ' Only an output of "0" counts as a deletion; any other code or text is shown as an error.
-        ' After a caught exception resultMessage is still empty and also lands here.
-        If resultMessage = "0" Then
+        ' Only an output of "0" counts as a deletion; any other text is shown as an error. MySQL's
+        ' codes go on to their messages below. After a caught exception resultMessage is still
+        ' empty and also lands here.
+        If resultMessage = "0" Or (My.Settings.selectedServer.ToUpper = "MYSQL" And resultMessage <> "") Then
             result = True
         Else
             g.sendError(resultMessage)

@@ -238,8 +238,8 @@ Public Class MD04
         End If
 
         ' Only a result of "0" counts as deleted; any other text is shown as an error and the form
-        ' is kept.
-        If sMSG = "0" Then
+        ' is kept. MySQL's codes go on to their messages below.
+        If sMSG = "0" Or (My.Settings.selectedServer.ToUpper = "MYSQL" And sMSG <> "") Then
             successFlag = True
         Else
             g.sendError(sMSG)

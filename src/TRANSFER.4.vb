@@ -391,7 +391,7 @@ Partial Public Class TRANSFER
     ''' table empty.
     ''' </summary>
     Private Sub loadDepreHistory2(ByVal assetNo As String)
-        Dim rows() As DataRow = depreHistTable.Select("ASSET_NO = '" & assetNo & "' ", "YEAR ASC")
+        Dim rows() As DataRow = depreHistTable.Select("ASSET_NO = '" & Replace(assetNo, "'", "''") & "' ", "YEAR ASC")
         tempDepreTable.Clear()
 
         If rows.Length > 0 Then
@@ -443,10 +443,10 @@ Partial Public Class TRANSFER
         ' indexes, all of which have already been visited.
         For i = oldAssetTable.Rows.Count - 1 To 0 Step -1
             Dim oldAsset As String = oldAssetTable.Rows(i)("ASSET_NO").ToString
-            Dim impAssetRow() As DataRow = importedOldAssetTable.Select("OLD_ASSET_NO = '" & oldAsset & "'", "")
+            Dim impAssetRow() As DataRow = importedOldAssetTable.Select("OLD_ASSET_NO = '" & oldAsset.Replace("'", "''") & "'", "")
 
             If impAssetRow.Length > 0 Then
-                Dim rmRows() As DataRow = oldAssetTable.Select("ASSET_NO = '" & oldAsset & "'", "")
+                Dim rmRows() As DataRow = oldAssetTable.Select("ASSET_NO = '" & oldAsset.Replace("'", "''") & "'", "")
                 ' An asset number that occurs more than once in oldAssetTable is left in place.
                 If rmRows.Length = 1 Then
                     oldAssetTable.Rows.Remove(rmRows(0))
@@ -476,10 +476,10 @@ Partial Public Class TRANSFER
 
         For i = oldAssetTable.Rows.Count - 1 To 0 Step -1
             Dim oldAsset As String = oldAssetTable.Rows(i)("ASSET_NO").ToString
-            Dim impAssetRow() As DataRow = importedOldAssetTable.Select("OLD_ASSET_NO = '" & oldAsset & "'", "")
+            Dim impAssetRow() As DataRow = importedOldAssetTable.Select("OLD_ASSET_NO = '" & oldAsset.Replace("'", "''") & "'", "")
 
             If impAssetRow.Length > 0 Then
-                Dim rmRows() As DataRow = oldAssetTable.Select("ASSET_NO = '" & oldAsset & "'", "")
+                Dim rmRows() As DataRow = oldAssetTable.Select("ASSET_NO = '" & oldAsset.Replace("'", "''") & "'", "")
                 If rmRows.Length = 1 Then
                     oldAssetTable.Rows.Remove(rmRows(0))
                 End If

@@ -69,6 +69,7 @@ Public Class login
         Dim ServerFound() As DataRow = serverTable.Select("DESCRIPTION = '" & lkupServer.EditValue & "'", "")
 
         If ServerFound.Length > 0 Then
+            cmbServer.EditValue = ServerFound(0).Item("TYPE").ToString.Trim
             If cmbServer.Text = "SQL Server" Then
                 sqlServerLogin = New SqlConnection
                 sqlServerString = _

@@ -466,15 +466,15 @@ Public Class main
                 " , (SELECT AL.LOCATION_NAME_ENG FROM ASSET_LOCATION AL WHERE AL.LOCATION_ID = MH.OLD_LOCATION) OLD_LOCATION_NAME " & _
                 " , (SELECT AL.LOCATION_NAME_THA FROM ASSET_LOCATION AL WHERE AL.LOCATION_ID = MH.OLD_LOCATION) OLD_LOCATION_NAME_THA " & _
                 " , MH.OLD_USER " & _
-                " , (SELECT AU.USER_FIRSTNAME + AU.USER_LASTNAME FROM ASSET_USER AU WHERE AU.USER_ID = MH.OLD_USER) OLD_USER_FULLNAME " & _
+                " , (SELECT CONCAT(AU.USER_FIRSTNAME, ' ', AU.USER_LASTNAME) FROM ASSET_USER AU WHERE AU.USER_ID = MH.OLD_USER) OLD_USER_FULLNAME " & _
                 " , MH.NEW_LOCATION " & _
                 " , (SELECT AL.LOCATION_NAME_ENG FROM ASSET_LOCATION AL WHERE AL.LOCATION_ID = MH.NEW_LOCATION) NEW_LOCATION_NAME " & _
                 " , (SELECT AL.LOCATION_NAME_THA FROM ASSET_LOCATION AL WHERE AL.LOCATION_ID = MH.NEW_LOCATION) NEW_LOCATION_NAME_THA " & _
                 " , MH.NEW_USER " & _
-                " , (SELECT AU.USER_FIRSTNAME + ' ' + AU.USER_LASTNAME FROM ASSET_USER AU WHERE AU.USER_ID = MH.NEW_USER) NEW_USER_FULLNAME " & _
+                " , (SELECT CONCAT(AU.USER_FIRSTNAME, ' ', AU.USER_LASTNAME) FROM ASSET_USER AU WHERE AU.USER_ID = MH.NEW_USER) NEW_USER_FULLNAME " & _
                 " , DATE_FORMAT(MH.TRANSFER_DATE, '%d/%m/%Y') TRANSFER_DATE " & _
                 " , MH.USER_ID " & _
-                " , (SELECT U.USER_FIRSTNAME + ' ' + U.USER_LASTNAME     " & _
+                " , (SELECT CONCAT(U.USER_FIRSTNAME, ' ', U.USER_LASTNAME)     " & _
                 "    FROM ASSET_USER U LEFT JOIN ASSET_SYSTEM_USER SU ON U.USER_ID = SU.ASSET_USER_ID     " & _
                 "    WHERE SU.USER_ID = MH.USER_ID) SUBMIT_BY " & _
                 " FROM ASSET_MOVEMENT_HISTORY MH LEFT JOIN ASSET_ITEM AI ON MH.ASSET_CODE = AI.ASSET_CODE " & _
@@ -500,8 +500,8 @@ Public Class main
     End Sub
 
     ''' <summary>
-    ''' Runs CLEAR_DATABASE only after Yes. It uses the field connections, so they must already hold
-    ''' a connection string from main_Load.
+    ''' Runs CLEAR_DATABASE only after Yes. It uses the field connections and sets their string from
+    ''' the log-in's settings, since main_Load runs before the log-in.
     ''' </summary>
     Private Sub mnuClearDB_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuClearDB.ItemClick
         Dim msg As String = ""
@@ -513,6 +513,7 @@ Public Class main
             If My.Settings.selectedServer = "SQL Server" Then
                 ' Open sits outside the Try, so an exception from Open is not caught by this
                 ' handler.
+                sqlconn.ConnectionString = d.getSqlConnectionString
                 sqlconn.Open()
                 ' The procedure runs inside a transaction; any exception rolls back its work
                 ' before the message is shown.
@@ -535,6 +536,7 @@ Public Class main
                     sqlconn.Close()
                 End Try
             Else
+                mysqlconn.ConnectionString = d.getSqlConnectionString
                 mysqlconn.Open()
                 Dim tran As MySqlTransaction = mysqlconn.BeginTransaction
                 Try

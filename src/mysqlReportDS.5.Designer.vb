@@ -6,7 +6,7 @@ Partial Public Class mysqlReportDS
         Implements Global.System.Collections.IEnumerable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Function AddAR004_MySQL_DataTableRow( _
+        Public Overloads Function AddAR004_MySQL_DataTableRow( _
                     ByVal BUY_DATE As String,  _
                     ByVal ASSET_CODE As String,  _
                     ByVal OLD_ASSET_CODE As String,  _

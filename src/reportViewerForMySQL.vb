@@ -310,9 +310,9 @@ Public Class reportViewerForMySQL
             'เพิ่ม parameters
             For i As Integer = 0 To paramTable.Rows.Count - 1
                 Dim paramName As String = paramTable.Rows(i).Item("PARAM_ID").ToString
-                ' The query receives the raw grid text, not the converted value PrepareParameter
-                ' hands to the report, so a date goes to MySQL exactly as typed.
-                Dim paramValue As String = paramTable.Rows(i).Item("DEFAULT").ToString
+                ' The query receives the value PrepareParameter converted for the report (row i of
+                ' prms), so a date goes to MySQL as yyyy-mm-dd.
+                Dim paramValue As String = CType(prms(i).CurrentValues(0), ParameterDiscreteValue).Value
                 ' "@name" becomes "?name"; the SQL set through initial must use ?-prefixed names
                 ' equal to PARAM_ID without any @.
                 paramName = "?" & paramName.Replace("@", "")

@@ -1,0 +1,50 @@
+' A small working stand-in for DevExpress.XtraTab, which can't be had here: a TabControl and its pages.
+Imports System.ComponentModel
+Imports DevExpress.Utils
+
+Namespace DevExpress.XtraTab
+
+    Public Class XtraTabControl
+        Inherits TabControl
+        Implements ISupportInitialize
+
+        Public Property SelectedTabPage As XtraTabPage
+            Get
+                Return TryCast(SelectedTab, XtraTabPage)
+            End Get
+            Set(value As XtraTabPage)
+                SelectedTab = value
+            End Set
+        End Property
+
+        Public Property SelectedTabPageIndex As Integer
+            Get
+                Return SelectedIndex
+            End Get
+            Set(value As Integer)
+                SelectedIndex = value
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class PageAppearance
+        Public ReadOnly Property Header As New AppearanceObject
+    End Class
+
+    Public Class XtraTabPage
+        Inherits TabPage
+
+        Public ReadOnly Property Appearance As New PageAppearance
+
+        Public Sub New()
+            UseVisualStyleBackColor = True
+        End Sub
+    End Class
+
+End Namespace
