@@ -9,7 +9,8 @@ Partial Public Class AM01
 
 #Region "SAVE/DELETE DATA"
     Private Sub saveDataForMySQL(ByVal mysqlconnc As MySqlConnection, ByVal transac As MySqlTransaction)
-        Dim flag, assetCode As String
+        ' assetCode is the form's field, as in saveDataForSQL: btnSave_Click focuses the saved row by it.
+        Dim flag As String
         Dim save_cmd, save_depre_cmd As MySqlCommand
 
         ' The asset code is group text, trimmed label text and number concatenated. The cancel

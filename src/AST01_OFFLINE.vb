@@ -13,12 +13,13 @@ Public Class AST01_OFFLINE
 		Return True
 	End Function
 
-	Private Sub AST01_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+	Protected Overridable Sub AST01_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 		My.Forms.main.mnuAST01_OFFLINE.Enabled = True
 	End Sub
 
 	Private Sub AST01_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-		SqlConn.ConnectionString = d.getSqlConnectionString
+		' A MySQL login's string would make SqlClient throw here; the SQL Server calls then show their message.
+		If My.Settings.selectedServer = "SQL Server" Then SqlConn.ConnectionString = d.getSqlConnectionString
 		ClearControl()
 	End Sub
 

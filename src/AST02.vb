@@ -109,7 +109,8 @@ Public Class AST02
     End Sub
 
     Private Sub AST02_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        sqlconn.ConnectionString = d.getSqlConnectionString()
+        ' A MySQL login's string would make SqlClient throw here; the SQL Server calls then show their message.
+        If My.Settings.selectedServer = "SQL Server" Then sqlconn.ConnectionString = d.getSqlConnectionString()
         Dim drd As DataRow
 
         Text = "AST02  ASSET LOSS REPORT"
@@ -180,6 +181,7 @@ Public Class AST02
         End If
         ' The "all" row has an empty ID and is sent as "0". A lookup with nothing picked gives
         ' Nothing, which VB also treats as equal to "", so it sends "0" too.
+        ClearReport()
         AddParameterWithValue("@ASSET_TYPE", IIf(lkupType.EditValue = "", "0", lkupType.EditValue))
         AddParameterWithValue("@DEP_CODE", IIf(lkupLocation.EditValue = "", "0", lkupLocation.EditValue))
         AddParameterWithValue("@STOCK_DATE", DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim))

@@ -64,7 +64,8 @@ Public Class AST03
     End Sub
 
     Private Sub AST03_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        sqlconn.ConnectionString = d.getSqlConnectionString()
+        ' A MySQL login's string would make SqlClient throw here; the SQL Server calls then show their message.
+        If My.Settings.selectedServer = "SQL Server" Then sqlconn.ConnectionString = d.getSqlConnectionString()
         Me.Text = "AST03  ASSET GAIN REPORT"
         ActiveReport = New AST03_Report
 
@@ -121,6 +122,7 @@ Public Class AST03
 
         ' A blank selection, including the blank first row added on load, is sent to the report as
         ' "0".
+        ClearReport()
         AddParameterWithValue("@ASSET_TYPE", IIf(lkupType.EditValue = "", "0", lkupType.EditValue))
         AddParameterWithValue("@DEP_CODE", IIf(lkupLocation.EditValue = "", "0", lkupLocation.EditValue))
         AddParameterWithValue("@STOCK_DATE", DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim))

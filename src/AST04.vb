@@ -82,7 +82,8 @@ Public Class AST04
 
         ' This must be set before either adapter below uses sqlconn. Fill opens and closes the
         ' connection itself.
-        sqlconn.ConnectionString = d.getSqlConnectionString()
+        ' A MySQL login's string would make SqlClient throw here; the SQL Server calls then show their message.
+        If My.Settings.selectedServer = "SQL Server" Then sqlconn.ConnectionString = d.getSqlConnectionString()
         Me.Text = "AST04  ASSET WRONG DEPARTMENT REPORT"
         ActiveReport = New AST04_Report
 

@@ -72,7 +72,8 @@ Public Class AST05
     End Sub
 
     Private Sub AST05_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        sqlconn.ConnectionString = d.getSqlConnectionString
+        ' A MySQL login's string would make SqlClient throw here; the SQL Server calls then show their message.
+        If My.Settings.selectedServer = "SQL Server" Then sqlconn.ConnectionString = d.getSqlConnectionString
         Me.Text = "AST05  ASSET LIST REPORT"
         ActiveReport = New AST05_Report
 
@@ -140,6 +141,7 @@ Public Class AST05
 
         ' An empty selection is sent as "0", which the report is given in place of a type or
         ' location code.
+        ClearReport()
         AddParameterWithValue("@ASSET_TYPE", IIf(lkupType.EditValue = "", "0", lkupType.EditValue))
         AddParameterWithValue("@DEP_CODE", IIf(lkupLocation.EditValue = "", "0", lkupLocation.EditValue))
         AddParameterWithValue("@STOCK_DATE", DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim))

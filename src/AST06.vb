@@ -61,7 +61,8 @@ Public Class AST06
         main.mnuAST06.Enabled = True
     End Sub
     Private Sub AST06_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        sqlconn.ConnectionString = d.getSqlConnectionString
+        ' A MySQL login's string would make SqlClient throw here; the SQL Server calls then show their message.
+        If My.Settings.selectedServer = "SQL Server" Then sqlconn.ConnectionString = d.getSqlConnectionString
         Me.Text = "AST06  ASSET LIST-LOSS REPORT"
         ' ViewReport needs this instance, so it is created before the list loads, which may fail.
         ActiveReport = New AST06_Report

@@ -100,7 +100,8 @@ Public Class AST07
     Private Sub AST07_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Both adapters below use sqlconn, so its connection string must be set first.
-        sqlconn.ConnectionString = d.getSqlConnectionString
+        ' A MySQL login's string would make SqlClient throw here; the SQL Server calls then show their message.
+        If My.Settings.selectedServer = "SQL Server" Then sqlconn.ConnectionString = d.getSqlConnectionString
         Me.Text = "AST07  ASSET LIST-LOSS (NOT GROUP BY TYPE) REPORT"
 
         ' One report instance per form load, reused by every View Report click.
@@ -166,6 +167,7 @@ Public Class AST07
         End If
         ' EditValue is an Object, so this comparison is late-bound. An unselected lookup (Nothing)
         ' also compares equal to "" and sends "0".
+        Me.ClearReport()
         Me.AddParameterWithValue("@ASSET_TYPE", IIf(Me.lkupType.EditValue = "", "0", Me.lkupType.EditValue))
         Me.AddParameterWithValue("@DEP_CODE", IIf(Me.lkupLocation.EditValue = "", "0", Me.lkupLocation.EditValue))
         Me.AddParameterWithValue("@STOCK_DATE", DateFunction.ThDate2DBDate(Me.TbxStockDate.Text.Trim))

@@ -72,7 +72,8 @@ Public Class AST08
     End Sub
 
     Private Sub AST08_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        sqlconn.ConnectionString = d.getSqlConnectionString
+        ' A MySQL login's string would make SqlClient throw here; the SQL Server calls then show their message.
+        If My.Settings.selectedServer = "SQL Server" Then sqlconn.ConnectionString = d.getSqlConnectionString
 
         Me.Text = "AST08  ASSET LIST-LOSS (NOT GROUP BY TYPE) REPORT"
         ActiveReport = New AST08_Report
@@ -128,6 +129,7 @@ Public Class AST08
         Else
 
             ' An empty type or location ID is sent to the report as "0".
+            ClearReport()
             AddParameterWithValue("@ASSET_TYPE", IIf(lkupType.EditValue = "", "0", lkupType.EditValue))
             AddParameterWithValue("@DEP_CODE", IIf(lkupLocation.EditValue = "", "0", lkupLocation.EditValue))
             AddParameterWithValue("@STOCK_DATE", DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim))

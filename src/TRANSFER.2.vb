@@ -156,14 +156,20 @@ Partial Public Class TRANSFER
         End If
 
         ' The legacy database is always read through SqlClient on sqlconn2, whichever server the
-        ' current register uses. It is opened and closed here around loadData, which does neither.
-        sqlconn2.Open()
-        loadData(sqlconn2)
-        ' Details are filled only when exactly one grid row is selected.
-        If GridView1.SelectedRowsCount = 1 Then
-            getDataInfo()
-        End If
-        sqlconn2.Close()
+        ' current register uses. It is opened and closed here around loadData, which does neither;
+        ' a legacy server that cannot be reached is reported instead of ending the program.
+        Try
+            sqlconn2.Open()
+            loadData(sqlconn2)
+            ' Details are filled only when exactly one grid row is selected.
+            If GridView1.SelectedRowsCount = 1 Then
+                getDataInfo()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            sqlconn2.Close()
+        End Try
         main.Cursor = Cursors.Arrow
         GridView1.ClearSelection()
     End Sub

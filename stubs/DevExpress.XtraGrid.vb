@@ -89,9 +89,20 @@ Namespace DevExpress.XtraGrid
             Dim list As Object = _source
             Dim ds = TryCast(_source, DataSet)
             If ds IsNot Nothing AndAlso _member <> "" Then list = If(ds.Tables.Contains(_member), ds.Tables(_member), Nothing)
+            ' A designer DataSet or DataTable gets its tables and columns only at its own EndInit.
+            Dim pending = TryCast(If(ds IsNot Nothing AndAlso Not ds.IsInitialized, ds, list), ISupportInitializeNotification)
+            If pending IsNot Nothing AndAlso Not pending.IsInitialized Then
+                AddHandler pending.Initialized, AddressOf SourceInitialized
+                Return
+            End If
             If Grid.DataSource IsNot list Then Grid.DataSource = list
             BoundList = TryCast(ListBindingHelper.GetList(list), IBindingList)
             View?.CheckRows()
+        End Sub
+
+        Private Sub SourceInitialized(sender As Object, e As EventArgs)
+            RemoveHandler CType(sender, ISupportInitializeNotification).Initialized, AddressOf SourceInitialized
+            Bind()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

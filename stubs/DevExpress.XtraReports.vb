@@ -4,26 +4,16 @@
 
 Namespace DevExpress.XtraReports.UI
 
-    Public Class XRBinding
-        Public Property PropertyName As String
-        Public Property DataMember As String
-
-        Public Sub New(ByVal propertyName As String, ByVal dataSource As Object, ByVal dataMember As String)
-            Me.PropertyName = propertyName
-            Me.DataMember = dataMember
-        End Sub
-    End Class
-
+    ''' <summary>The data members bound to a label.</summary>
     Public Class XRBindingCollection
-        Inherits List(Of XRBinding)
+        Inherits List(Of String)
 
         Public Overloads Sub Add(ByVal propertyName As String, ByVal dataSource As Object, ByVal dataMember As String)
-            Add(New XRBinding(propertyName, dataSource, dataMember))
+            Add(dataMember)
         End Sub
     End Class
 
     Public Class XRLabel
-        Public Property Text As String = ""
         Public ReadOnly Property DataBindings As New XRBindingCollection
     End Class
 
@@ -46,8 +36,8 @@ Namespace DevExpress.XtraReports.UI
             Dim grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
             For Each band In Bands
                 For Each lbl In band.Controls
-                    For Each b In lbl.DataBindings
-                        Dim field = b.DataMember.Substring(b.DataMember.LastIndexOf(".") + 1)
+                    For Each member In lbl.DataBindings
+                        Dim field = member.Substring(member.LastIndexOf(".") + 1)
                         grid.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = field, .HeaderText = field})
                     Next
                 Next

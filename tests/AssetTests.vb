@@ -69,8 +69,9 @@ Public Class AssetTests
         Assert.Equal("Notebook A", Scalar("SELECT MODEL_ENG FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'"))
         Assert.Equal("Notebook B", Scalar("SELECT MODEL_ENG FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0002'"))
         Assert.Equal("SL 20.00 1.000 IN", Scalar("SELECT CONCAT_WS(' ', DEPRE_TYPE, DEPRE_RATE, SCRAP_VALUE, SCRAP_FLAG) FROM ASSET_DEPRE_INFO WHERE ASSET_CODE = '20001-0002'"))
-        ' the grid is reloaded after the save and holds both
+        ' the grid is reloaded after the save and holds both, the saved one focused
         Assert.Equal(2, f.assetGridView.RowCount)
+        Assert.Equal("0002", f.tbxAssetNo.Text)
     End Sub
 
     <Fact>
@@ -131,6 +132,7 @@ Public Class AssetTests
         m.chkClear.Checked = True
         m.btnMove.PerformClick()
         Pump()
+        IO.File.WriteAllText("/tmp/am5/msgs.txt", String.Join(vbLf & "====" & vbLf, Messages))
         Assert.Null(Scalar("SELECT RESP_USER_ID FROM ASSET_ITEM"))
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM ASSET_MOVEMENT_HISTORY")))
     End Sub

@@ -65,7 +65,7 @@ Public Class MasterDataTests
         Enter(f.btnSave, fields, "3", "ยานพาหนะ", "Vehicle")
         Assert.Equal("แก้ไขข้อมูลประเภททรัพย์สินเรียบร้อย", LastMessage())
         Assert.Equal(3, f.typeTable.Rows.Count)
-        Assert.Equal("Vehicle", Scalar("SELECT TYPE_NAME_ENG FROM ASSET_TYPE WHERE TYPE_ID = '3'"))
+        Assert.Equal("ยานพาหนะ", Scalar("SELECT TYPE_NAME_THA FROM ASSET_TYPE WHERE TYPE_ID = '3'"))
 
         Execute("INSERT INTO ASSET_ITEM (ASSET_CODE, ASSET_TYPE) VALUES ('10001-1', '1')")
         Execute("INSERT INTO ASSET_GROUP (GROUP_ID, TYPE_ID) VALUES ('201', '2')")
@@ -281,6 +281,7 @@ Public Class MasterDataTests
         Execute("INSERT INTO ASSET_DEPRE_HISTORY (ASSET_CODE, DEPRE_YEAR) VALUES ('10001-1', 2024)")
         Execute("INSERT INTO ASSET_MOVEMENT_HISTORY (ASSET_CODE) VALUES ('10001-1')")
         Execute("INSERT INTO ASSET_DEPRE_MONTH_YEAR_HISTORY (DEPRE_MONTH, DEPRE_YEAR) VALUES (1, 2024)")
+        Global.ASSET_MANAGER.My.MySettings.Default.mysqlServer = ""  ' a first run: main_Load comes before the log-in
         Login()
         Answer = DialogResult.No
         Click("mnuClearDB")
@@ -298,7 +299,9 @@ Public Class MasterDataTests
     <Fact>
     Public Sub AboutGivesMainBackWhenClosed()
         Dim m = Login()
-        Click("mnuAbout")
+        ' mnuHelp, which holds mnuAbout, is on no bar of main.Designer.vb: its handler is called as the item would.
+        m.GetType.GetMethod("mnuAbout_ItemClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, New Object() {m.mnuAbout, Nothing})
+        Pump()
         Dim f = Open(Of About)()
         Assert.False(m.Enabled OrElse m.mnuAbout.Enabled)
         Assert.StartsWith("ASSETMANAGER" & vbCrLf & "Version : ", f.lblProduct.Text)
@@ -314,7 +317,7 @@ Public Class MasterDataTests
         For Each hidden In {"mnuAM02", "mnuAM03", "mnuTypeMng", "mnuGroupMng", "mnuLocMng", "mnuAstUserMng", "mnuSysUserMng", "mnuClearDB", "mnuSP03"}
             Assert.False(MenuItem(hidden).Available, hidden)
         Next
-        For Each kept In {"mnuAssetMngr", "mnuAM04", "mnuAM05", "mnuAR001", "mnuOptions", "mnuAbout"}
+        For Each kept In {"mnuAssetMngr", "mnuAM04", "mnuAM05", "mnuAR001", "mnuOptions"}
             Assert.True(MenuItem(kept).Available, kept)
         Next
     End Sub

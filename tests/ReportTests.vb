@@ -41,7 +41,7 @@ Public Class ReportTests
         Assert.Equal({2000D, 4400D, 0D, 12000D}, Amounts(rows(0), "ALL_DEPRE", "ACC_DEPRE", "PRE_DEPRE", "NET_CAL_PRICE"))
         Assert.Equal({2400D, 4400D, 2000D, 12000D}, Amounts(rows(1), "ALL_DEPRE", "ACC_DEPRE", "PRE_DEPRE", "NET_CAL_PRICE"))
         Assert.Equal({600D, 600D, 0D, 6000D}, Amounts(rows(2), "ALL_DEPRE", "ACC_DEPRE", "PRE_DEPRE", "NET_CAL_PRICE"))
-        Assert.Equal(200D, rows(1)("DEC_DEPRE"))
+        Assert.Equal(200D, CDec(rows(1)("DEC_DEPRE")))
     End Sub
 
     <Fact>

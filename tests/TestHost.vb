@@ -91,11 +91,22 @@ Friend Module TestHost
 
     ''' <summary>Clicks the menu item of main whose name is given (e.g. "mnuAM02").</summary>
     Public Sub ClickMenu(ByVal name As String)
-        Dim found = Forms.main.MainMenuStrip.Items.Find(name, True)
-        Assert.True(found.Length > 0, "no menu item " & name)
-        found(0).PerformClick()
+        Dim item = FindMenu(Forms.main.MainMenuStrip.Items, name)
+        Assert.True(item IsNot Nothing, "no menu item " & name)
+        item.PerformClick()
         Pump()
     End Sub
+
+    Private Function FindMenu(ByVal items As ToolStripItemCollection, ByVal name As String) As ToolStripItem
+        For Each item As ToolStripItem In items
+            If item.Name = name Then Return item
+            If TypeOf item Is ToolStripDropDownItem Then
+                Dim found = FindMenu(CType(item, ToolStripDropDownItem).DropDownItems, name)
+                If found IsNot Nothing Then Return found
+            End If
+        Next
+        Return Nothing
+    End Function
 
     ''' <summary>The open window of the given type.</summary>
     Public Function Open(Of T As Form)() As T
