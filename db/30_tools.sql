@@ -6,8 +6,9 @@ DELIMITER //
 CREATE FUNCTION GET_PRE_DEPRE(P_ASSET_CODE VARCHAR(20), P_YEAR INT) RETURNS DECIMAL(18,2) READS SQL DATA
   RETURN (SELECT IFNULL(SUM(ALL_DEPRE), 0) FROM ASSET_DEPRE_HISTORY WHERE ASSET_CODE = P_ASSET_CODE AND DEPRE_YEAR < P_YEAR) //
 
--- Deletes the asset data (items, depreciation info and history, processed months, movements);
--- ASSET_USER and ASSET_SYSTEM_USER stay (main.vb:508). DELETE, not TRUNCATE: the client's transaction holds it.
+-- Deletes the asset data and all related data (items, depreciation info and history, processed months,
+-- movements, types, groups, locations); only ASSET_USER and ASSET_SYSTEM_USER stay, as main.vb's warning
+-- says (main.vb mnuClearDB). DELETE, not TRUNCATE: the client's transaction holds it.
 CREATE PROCEDURE CLEAR_DATABASE()
 BEGIN
   DELETE FROM ASSET_MOVEMENT_HISTORY;
@@ -15,6 +16,9 @@ BEGIN
   DELETE FROM ASSET_DEPRE_HISTORY;
   DELETE FROM ASSET_DEPRE_INFO;
   DELETE FROM ASSET_ITEM;
+  DELETE FROM ASSET_GROUP;
+  DELETE FROM ASSET_TYPE;
+  DELETE FROM ASSET_LOCATION;
 END //
 
 DELIMITER ;

@@ -315,6 +315,7 @@ Public Class AM05
                 Dim command As SqlCommand = sqlconn.CreateCommand
                 sqlquery = "SELECT ASSET_CODE " & _
                 " ,ASSET_LOCATION " & _
+                " ,RESP_USER_ID " & _
                 " ,MODEL_THA " & _
                 " ,MODEL_ENG " & _
                 " ,CONVERT(VARCHAR(10), BUY_DATE, 103) BUY_DATE " & _
@@ -338,6 +339,7 @@ Public Class AM05
                     tbxReference.Text = reader("REF").ToString
                     tbxRemark.Text = reader("REMARK").ToString
                     _old_location = reader("ASSET_LOCATION").ToString
+                    lblUserID.Text = reader("RESP_USER_ID").ToString
                 Else
                     found = False
                 End If
@@ -354,6 +356,7 @@ Public Class AM05
                 Dim mycommand As MySqlCommand = mysqlconn.CreateCommand
                 mysqlquery = "SELECT ASSET_CODE " & _
                 " ,ASSET_LOCATION " & _
+                " ,RESP_USER_ID " & _
                 " ,MODEL_THA " & _
                 " ,MODEL_ENG " & _
                 " ,DATE_FORMAT(BUY_DATE, '%d/%m/%Y') BUY_DATE " & _
@@ -376,6 +379,7 @@ Public Class AM05
                     tbxReference.Text = myreader("REF").ToString
                     tbxRemark.Text = myreader("REMARK").ToString
                     _old_location = myreader("ASSET_LOCATION").ToString
+                    lblUserID.Text = myreader("RESP_USER_ID").ToString
                 Else
                     found = False
                 End If
@@ -386,6 +390,15 @@ Public Class AM05
             mysqlconn.Close()
         End If
 
+        ' A typed code shows its holder and location as a chosen row does (getItemInfo): btnMove_Click
+        ' sends lblUserID as the old user.
+        If found Then
+            Dim dr() As DataRow = userTable.Select("USER_ID = '" & lblUserID.Text & "'", "")
+            lblUserName.Text = If(dr.Length > 0, dr(0)("USER_FULLNAME").ToString, "-")
+            If lblUserID.Text = "" Then lblUserID.Text = "-"
+            dr = locationTable.Select("LOCATION_ID = '" & _old_location & "'", "")
+            lblLocation.Text = If(dr.Length > 0, dr(0)("LOCATION_NAME_ENG").ToString, "-")
+        End If
         ' found is also False when the query threw, so the error message is followed by the
         ' not-found message and a cleared form.
         If found = False Then

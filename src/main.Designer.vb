@@ -105,7 +105,7 @@ Partial Class main
         Me.mnuMain.DockCol = 0
         Me.mnuMain.DockRow = 0
         Me.mnuMain.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
-        Me.mnuMain.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.mnuFile), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuAstMng), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuMstrData), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuTools), New DevExpress.XtraBars.LinkPersistInfo(Me.S), New DevExpress.XtraBars.LinkPersistInfo(Me.BarStaticItem3, True)})
+        Me.mnuMain.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.mnuFile), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuAstMng), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItem1), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuMstrData), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuTools), New DevExpress.XtraBars.LinkPersistInfo(Me.S), New DevExpress.XtraBars.LinkPersistInfo(Me.mnuHelp), New DevExpress.XtraBars.LinkPersistInfo(Me.BarStaticItem3, True)})
         Me.mnuMain.OptionsBar.AllowQuickCustomization = False
         Me.mnuMain.OptionsBar.DisableCustomization = True
         Me.mnuMain.OptionsBar.DrawDragBorder = False

@@ -468,6 +468,16 @@ Namespace DevExpress.XtraEditors
                 Return _props
             End Get
         End Property
+
+        ''' <summary>Set through CheckState, so CheckStateChanged fires when code changes it too.</summary>
+        Public Shadows Property Checked As Boolean
+            Get
+                Return MyBase.Checked
+            End Get
+            Set(value As Boolean)
+                CheckState = If(value, System.Windows.Forms.CheckState.Checked, System.Windows.Forms.CheckState.Unchecked)
+            End Set
+        End Property
     End Class
 
     ''' <summary>An up/down number box clamped to Properties.MinValue..MaxValue.</summary>

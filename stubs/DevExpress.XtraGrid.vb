@@ -18,7 +18,7 @@ Namespace DevExpress.XtraGrid
 
         Public Const InvalidRowHandle As Integer = Integer.MinValue
         Friend WithEvents Grid As New GridBox
-        Private WithEvents BoundList As IBindingList
+        Friend WithEvents BoundList As IBindingList
         Private _source As Object, _member As String = "", _main As BaseView
         Friend Initializing As Boolean
         Public ReadOnly Property ViewCollection As New List(Of BaseView)
@@ -303,7 +303,10 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public ReadOnly Property RowCount As Integer
             Get
-                Return If(Grid Is Nothing, 0, Grid.Rows.Count)
+                If Grid Is Nothing Then Return 0
+                ' While a bound table is refilled the grid may still hold rows the list no longer has.
+                Dim bl = GridControl.BoundList
+                Return If(bl Is Nothing, Grid.Rows.Count, Math.Min(Grid.Rows.Count, bl.Count))
             End Get
         End Property
 

@@ -30,6 +30,15 @@ Public Class AssetTests
         Return Open(Of AM01)()
     End Function
 
+    ''' <summary>Two assets at L01, the second held by U01, and AM05 opened from the menu.</summary>
+    Private Shared Function OpenAM05() As AM05
+        Execute("INSERT INTO ASSET_ITEM (ASSET_CODE, ASSET_TYPE, ASSET_GROUP, ASSET_LOCATION, RESP_USER_ID, MODEL_ENG, BUY_DATE) VALUES " &
+                "('20001-0001', '2', '20001', 'L01', NULL, 'Notebook A', '2026-03-15'), ('20001-0002', '2', '20001', 'L01', 'U01', 'Notebook B', '2026-04-01')")
+        Login()
+        ClickMenu("mnuAM05")
+        Return Open(Of AM05)()
+    End Function
+
     ''' <summary>New, the fields of one asset in group 20001 at L01, then Save.</summary>
     Private Shared Sub SaveNew(ByVal f As AM01, ByVal model As String)
         f.btnNew.PerformClick()
@@ -86,6 +95,8 @@ Public Class AssetTests
         Pump()
         FilterAndSelect({f.lkupType, f.lkupGroup, f.lkupLocation}, f.btnFilter, f.assetGridView, "20001-0001")
         Assert.Equal("Notebook A, new battery", f.tbxModelEN.Text)
+        ' saved with the filter lookups on "All": type, group and location stay
+        Assert.Equal("2 20001 L01", Scalar("SELECT CONCAT_WS(' ', ASSET_TYPE, ASSET_GROUP, ASSET_LOCATION) FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'"))
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM ASSET_ITEM")))
     End Sub
 
@@ -115,11 +126,7 @@ Public Class AssetTests
 
     <Fact>
     Public Sub MovedAssetHasHistoryAndNewLocation()
-        Dim f = OpenAM01()
-        SaveNew(f, "Notebook A")
-        f.Close()
-        ClickMenu("mnuAM05")
-        Dim m = Open(Of AM05)()
+        Dim m = OpenAM05()
         FilterAndSelect({m.lkupType, m.lkupGroup, m.lkupLocation}, m.btnFilter, m.assetGridView, "20001-0001")
         m.lkupLocation2.EditValue = "L02"
         m.lkupUser.EditValue = "U01"
@@ -127,14 +134,30 @@ Public Class AssetTests
         Pump()
         Assert.Equal("ทำรายการเรียบร้อย", LastMessage())
         Assert.Equal("L01 L02 - U01 ADMIN", Scalar("SELECT CONCAT_WS(' ', OLD_LOCATION, NEW_LOCATION, OLD_USER, NEW_USER, USER_ID) FROM ASSET_MOVEMENT_HISTORY"))
-        Assert.Equal("L02 U01", Scalar("SELECT CONCAT_WS(' ', ASSET_LOCATION, RESP_USER_ID) FROM ASSET_ITEM"))
+        Assert.Equal("L02 U01", Scalar("SELECT CONCAT_WS(' ', ASSET_LOCATION, RESP_USER_ID) FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'"))
         ' ticking Clear takes the responsible user off again
         m.chkClear.Checked = True
         m.btnMove.PerformClick()
         Pump()
-        IO.File.WriteAllText("/tmp/am5/msgs.txt", String.Join(vbLf & "====" & vbLf, Messages))
-        Assert.Null(Scalar("SELECT RESP_USER_ID FROM ASSET_ITEM"))
+        Assert.Null(Scalar("SELECT RESP_USER_ID FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'"))
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM ASSET_MOVEMENT_HISTORY")))
+    End Sub
+
+    <Fact>
+    Public Sub TypedAssetCodeMovesWithItsOwnHolder()
+        Dim m = OpenAM05()
+        FilterAndSelect({m.lkupType, m.lkupGroup, m.lkupLocation}, m.btnFilter, m.assetGridView, "20001-0002")
+        Assert.Equal("U01", m.lblUserID.Text)
+        ' then the other asset by its code: its own holder (none) shows and is what the move records
+        m.tbxAssetCode.Text = "20001-0001"
+        LeaveBox(m.tbxAssetCode)
+        Assert.Equal("Notebook A", m.tbxModelEN.Text)
+        Assert.Equal("-", m.lblUserID.Text)
+        m.lkupLocation2.EditValue = "L02"
+        m.btnMove.PerformClick()
+        Pump()
+        Assert.Equal("20001-0001 L01 L02 -", Scalar("SELECT CONCAT_WS(' ', ASSET_CODE, OLD_LOCATION, NEW_LOCATION, OLD_USER, NEW_USER) FROM ASSET_MOVEMENT_HISTORY"))
+        Assert.Equal("L02", Scalar("SELECT CONCAT_WS(' ', ASSET_LOCATION, RESP_USER_ID) FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'"))
     End Sub
 
 End Class

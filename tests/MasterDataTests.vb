@@ -40,11 +40,6 @@ Public Class MasterDataTests
         Return Nothing
     End Function
 
-    Private Sub Click(ByVal name As String)
-        MenuItem(name).PerformClick()
-        Pump()
-    End Sub
-
     Private Function Count(ByVal table As String) As Integer
         Return CInt(Scalar("SELECT COUNT(*) FROM " & table))
     End Function
@@ -52,7 +47,7 @@ Public Class MasterDataTests
     <Fact>
     Public Sub TypesAreSavedAndATypeInUseIsKept()
         Dim m = Login()
-        Click("mnuTypeMng")
+        ClickMenu("mnuTypeMng")
         Dim f = Open(Of MD01)()
         Dim fields() As Control = {f.tbxTypeID, f.tbxTypeNameTHA, f.tbxTypeNameENG}
         Assert.False(m.mnuTypeMng.Enabled)
@@ -85,7 +80,7 @@ Public Class MasterDataTests
     Public Sub GroupsAreSavedAndListedByType()
         Execute("INSERT INTO ASSET_TYPE (TYPE_ID, TYPE_NAME_ENG) VALUES ('1', 'Land'), ('2', 'Building')")
         Login()
-        Click("mnuGroupMng")
+        ClickMenu("mnuGroupMng")
         Dim f = Open(Of MD02)()
         Dim fields() As Control = {f.tbxGroupID, f.tbxGroupNameTHA, f.tbxGroupNameENG}
         Enter(f.btnSave, fields, "101", "ที่ดินเปล่า", "Empty land")
@@ -119,7 +114,7 @@ Public Class MasterDataTests
     <Fact>
     Public Sub LocationsAreSavedAndALocationInUseIsKept()
         Login()
-        Click("mnuLocMng")
+        ClickMenu("mnuLocMng")
         Dim f = Open(Of MD03)()
         Dim fields() As Control = {f.tbxLocID, f.tbxLocNameTHA, f.tbxLocNameENG}
         Enter(f.btnSave, fields, "L1", "", "Head office")
@@ -141,7 +136,7 @@ Public Class MasterDataTests
     <Fact>
     Public Sub AssetUsersAreSavedAndDeleted()
         Dim m = Login()
-        Click("mnuAstUserMng")
+        ClickMenu("mnuAstUserMng")
         Dim f = Open(Of MD04)()
         Dim fields() As Control = {f.tbxUserID, f.tbxFirstname, f.tbxLastname, f.tbxDepartment, f.tbxPosition}
         Enter(f.btnSave, fields, "", "สมชาย", "ใจดี", "IT", "")
@@ -166,7 +161,7 @@ Public Class MasterDataTests
     Public Sub SystemUsersAreSavedAndTheirPasswordChanged()
         Execute("INSERT INTO ASSET_USER (USER_ID, USER_FIRSTNAME, USER_LASTNAME) VALUES ('A1', 'Ann', 'Lee'), ('A2', 'Bob', 'Roe')")
         Dim m = Login()
-        Click("mnuSysUserMng")
+        ClickMenu("mnuSysUserMng")
         Dim f = Open(Of MD05)()
         Dim add = Sub(user As String, pass As String, confirm As String, assetUser As String)
                       f.tbxUserID.Text = user
@@ -226,7 +221,7 @@ Public Class MasterDataTests
     Public Sub UnlockClearsALoginLeftOpen()
         Execute("INSERT INTO ASSET_SYSTEM_USER (USER_ID, PASSWORD, LEVEL, LOGIN_FLAG) VALUES ('U1', 'p1', '2', '*'), ('U2', 'p2', '2', NULL)")
         Dim m = Login()
-        Click("mnuSP03")
+        ClickMenu("mnuSP03")
         Dim f = Open(Of SP03)()
         For Each user In {"XX", "U2", "U1"}
             f.tbxUserID.Text = user
@@ -248,7 +243,7 @@ Public Class MasterDataTests
         Dim kept = {s.defDepreType, s.defCalcFlag, s.defScrapFlag, s.defScrapValue, s.selectedTheme}
         Try
             Dim m = Login()
-            Click("mnuOptions")
+            ClickMenu("mnuOptions")
             Dim f = Open(Of SP02)()
             Assert.False(m.Enabled OrElse m.mnuOptions.Enabled)
             f.rdoDepreType.SelectedIndex = 1
@@ -262,7 +257,7 @@ Public Class MasterDataTests
             Assert.Equal({"1", "1", "0", "2.000", "Black"}, {s.defDepreType, s.defCalcFlag, s.defScrapFlag, s.defScrapValue, s.selectedTheme})
             Assert.Equal("Black", m.mainLF.LookAndFeel.SkinName)
 
-            Click("mnuAssetMngr")
+            ClickMenu("mnuAssetMngr")
             Dim am = Open(Of AM01)()
             Assert.Equal({1, 1, 0}, {am.rdoDepreType.SelectedIndex, am.rdoClacFlag.SelectedIndex, am.rdoScrapFlag.SelectedIndex})
             Assert.Equal("2.000", am.tbxScrapValue.Text)
@@ -276,6 +271,9 @@ Public Class MasterDataTests
     <Fact>
     Public Sub ClearDatabaseKeepsOnlyTheUsers()
         Execute("INSERT INTO ASSET_USER (USER_ID) VALUES ('A1')")
+        Execute("INSERT INTO ASSET_TYPE (TYPE_ID) VALUES ('1')")
+        Execute("INSERT INTO ASSET_GROUP (GROUP_ID, TYPE_ID) VALUES ('101', '1')")
+        Execute("INSERT INTO ASSET_LOCATION (LOCATION_ID) VALUES ('L1')")
         Execute("INSERT INTO ASSET_ITEM (ASSET_CODE) VALUES ('10001-1')")
         Execute("INSERT INTO ASSET_DEPRE_INFO (ASSET_CODE) VALUES ('10001-1')")
         Execute("INSERT INTO ASSET_DEPRE_HISTORY (ASSET_CODE, DEPRE_YEAR) VALUES ('10001-1', 2024)")
@@ -284,12 +282,13 @@ Public Class MasterDataTests
         Global.ASSET_MANAGER.My.MySettings.Default.mysqlServer = ""  ' a first run: main_Load comes before the log-in
         Login()
         Answer = DialogResult.No
-        Click("mnuClearDB")
+        ClickMenu("mnuClearDB")
         Assert.Equal(1, Count("ASSET_ITEM"))
         Answer = DialogResult.Yes
-        Click("mnuClearDB")
+        ClickMenu("mnuClearDB")
         Assert.Equal("ข้อมูลทั้งหมดถูกลบเรียบร้อยแล้ว  กรุณาเริ่มโปรแกรมใหม่อีกครั้ง", LastMessage())
-        For Each t In {"ASSET_ITEM", "ASSET_DEPRE_INFO", "ASSET_DEPRE_HISTORY", "ASSET_MOVEMENT_HISTORY", "ASSET_DEPRE_MONTH_YEAR_HISTORY"}
+        For Each t In {"ASSET_ITEM", "ASSET_DEPRE_INFO", "ASSET_DEPRE_HISTORY", "ASSET_MOVEMENT_HISTORY", "ASSET_DEPRE_MONTH_YEAR_HISTORY",
+                       "ASSET_TYPE", "ASSET_GROUP", "ASSET_LOCATION"}
             Assert.Equal(0, Count(t))
         Next
         Assert.Equal(1, Count("ASSET_USER"))
@@ -299,9 +298,7 @@ Public Class MasterDataTests
     <Fact>
     Public Sub AboutGivesMainBackWhenClosed()
         Dim m = Login()
-        ' mnuHelp, which holds mnuAbout, is on no bar of main.Designer.vb: its handler is called as the item would.
-        m.GetType.GetMethod("mnuAbout_ItemClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, New Object() {m.mnuAbout, Nothing})
-        Pump()
+        ClickMenu("mnuAbout")
         Dim f = Open(Of About)()
         Assert.False(m.Enabled OrElse m.mnuAbout.Enabled)
         Assert.StartsWith("ASSETMANAGER" & vbCrLf & "Version : ", f.lblProduct.Text)

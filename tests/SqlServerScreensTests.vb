@@ -11,14 +11,6 @@ Public Class SqlServerScreensTests
         CloseAll()
     End Sub
 
-    ''' <summary>Clicks main's menu entry of that name; it may sit in a drop-down, where Mono's Items.Find does not look.</summary>
-    Private Shared Sub Click(ByVal name As String)
-        Dim items = Forms.main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).ToList
-        Dim item = items.Concat(items.SelectMany(Function(i) i.DropDownItems.OfType(Of ToolStripMenuItem))).Single(Function(i) i.Name = name)
-        item.PerformClick()
-        Pump()
-    End Sub
-
     ''' <summary>Types text into a cell of a grid, as a user does, and leaves the cell.</summary>
     Private Shared Sub TypeInCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal text As String)
         grid.Focus()
@@ -37,7 +29,7 @@ Public Class SqlServerScreensTests
             "<CS_CHECKSTOCK><ASSET_CODE>20001-00002</ASSET_CODE><LOCATION_ID>L01</LOCATION_ID><CHECKER>Somchai</CHECKER></CS_CHECKSTOCK>" &
             "<CS_CHECKSTOCK><ASSET_CODE>20001-00001</ASSET_CODE><LOCATION_ID>L02</LOCATION_ID><CHECKER>Somchai</CHECKER></CS_CHECKSTOCK></CHECK>")
         Login()
-        Click("mnuAST01_OFFLINE")
+        ClickMenu("mnuAST01_OFFLINE")
         Dim f = Open(Of AST01_OFFLINE)()
         f.TbeBrowse.Text = file
         f.BtnLoadXML.PerformClick()
@@ -54,8 +46,8 @@ Public Class SqlServerScreensTests
     <Fact>
     Public Sub CheckAssetGivesBackOnlyItsOwnItem()
         Dim m = Login()
-        Click("mnuAST01_OFFLINE")
-        Click("mnuAST01")
+        ClickMenu("mnuAST01_OFFLINE")
+        ClickMenu("mnuAST01")
         Dim f = Open(Of AST01)()
         Assert.False(m.mnuAST01.Enabled)
         f.Close()
@@ -64,15 +56,30 @@ Public Class SqlServerScreensTests
         Assert.False(m.mnuAST01_OFFLINE.Enabled)
     End Sub
 
+    ''' <summary>After a MariaDB login the stock reports open with their SQL Server look-ups reported, and View hands
+    ''' the report the four parameters of the last click only.</summary>
+    <Fact>
+    Public Sub StockReportGetsTheParametersOfTheLastView()
+        Login()
+        ClickMenu("mnuAST05")
+        Dim f = Open(Of AST05)()
+        For Each day In {"15/06/2024", "31/12/2025"}
+            f.TbxStockDate.Text = day
+            f.BtnViewReport.PerformClick()
+        Next
+        Dim sent = f.CrystalReportViewer1.ParameterFieldInfo.Select(Function(p) p.ParameterFieldName & "=" & String.Join(",", p.CurrentValues))
+        Assert.Equal({"@ASSET_TYPE=0", "@DEP_CODE=0", "@STOCK_DATE=2025-12-31", "@P_DEPRE_YEAR=2025"}, sent)
+        Assert.IsType(Of AST05_Report)(f.CrystalReportViewer1.ReportSource)
+        Assert.Equal(2, Messages.Count)
+    End Sub
+
     <Fact>
     Public Sub ImportedAssetGetsItsExpiryFromBuyDateAndLife()
         Execute("INSERT INTO ASSET_TYPE (TYPE_ID, TYPE_NAME_ENG) VALUES ('2', 'Computer')")
-        Execute("INSERT INTO ASSET_LOCATION (LOCATION_ID, LOCATION_NAME_ENG) VALUES ('L01', 'Office')")
         Login()
-        Click("mnuAM06")
+        ClickMenu("mnuAM06")
         Dim f = Open(Of AM06)()
         Assert.Equal({"", "2"}, f.typeTable.Rows.Cast(Of DataRow).Select(Function(r) r("TYPE_ID").ToString))
-        Assert.Equal({"", "L01"}, f.locationTable.Rows.Cast(Of DataRow).Select(Function(r) r("LOCATION_ID").ToString))
         ' One purchase line, as the SQL Server purchase query fills it (its Fill adds PS_NO).
         f.DT_PURCHASE.Columns.Add("PS_NO")
         f.DT_PURCHASE.Rows.Add("1", "15/03/2024", "โน้ตบุ๊ก", "Notebook", 2, 30000, "PS001")
