@@ -894,7 +894,8 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Overrides Property Text As String
+        ' Shadows, not Overrides: the group box paints the base Text, which stays "" when hidden.
+        Public Shadows Property Text As String
             Get
                 Return _caption
             End Get
