@@ -461,6 +461,12 @@ Public Class AM02
             Finally
                 mysqlconn.Close()
             End Try
+            ' As on SQL Server: the processed period is told, and closing makes the next opening
+            ' reload it rather than show the old one.
+            If isSuccess Then
+                g.sendOK("ประมวลผลค่าเสื่อมเดือน " & _month_no & " ปี " & _year_no & " เสร็จสิ้น")
+                Me.Close()
+            End If
 
         End If
     End Sub

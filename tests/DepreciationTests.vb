@@ -130,7 +130,7 @@ Public Class DepreciationTests
         Return values.ToArray
     End Function
 
-    ''' <summary>Asset Management > Depreciation Processing, Process, close.</summary>
+    ''' <summary>Asset Management > Depreciation Processing, Process: the period is told and the form closes.</summary>
     Private Sub RunMonth()
         ' periods are told apart by PROCESS_DATE, kept to the second
         Threading.Thread.Sleep(1000)
@@ -138,8 +138,8 @@ Public Class DepreciationTests
         Dim f = Open(Of Global.ASSET_MANAGER.AM02)()
         f.btnProcess.PerformClick()
         Pump()
-        f.Close()
-        Pump()
+        Assert.EndsWith("เสร็จสิ้น", LastMessage())
+        Assert.True(f.IsDisposed)
     End Sub
 
     ''' <summary>Asset Management > Special Asset Management, with the asset code typed in.</summary>
