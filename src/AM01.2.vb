@@ -80,6 +80,56 @@ Partial Public Class AM01
         Return text.Replace("'", "''")
     End Function
 
+    ''' <summary>
+    ''' The asset rows of the three lookups for MySQL (Filter, and LoadData after a save or delete):
+    ''' DATE_FORMAT gives the dd/mm/yyyy text.
+    ''' </summary>
+    Private Function assetQueryForMySQL() As String
+        Return " SELECT " & _
+                   "A.ASSET_CODE " & _
+                   " ,A.ASSET_TYPE " & _
+                   " ,A.ASSET_GROUP " & _
+                   " ,A.ASSET_LOCATION " & _
+                   " ,A.RESP_USER_ID " & _
+                   " ,A.AC_CODE " & _
+                   " ,A.AC_CODE_DEPRE " & _
+                   " ,A.AC_CODE_ACC " & _
+                   " ,A.PURCHASE_CODE " & _
+                   " ,A.MODEL_THA " & _
+                   " ,A.MODEL_ENG " & _
+                   " ,A.QTY " & _
+                   " ,A.BUY_PRICE " & _
+                   " ,A.CAL_PRICE " & _
+                   " ,DATE_FORMAT(A.BUY_DATE, '%d/%m/%Y') BUY_DATE " & _
+                   " ,A.LIFE " & _
+                   " ,DATE_FORMAT(A.EXPIRE_DATE, '%d/%m/%Y') EXPIRE_DATE " & _
+                   " ,A.REFERENCE " & _
+                   " ,A.REMARK " & _
+                   " ,A.IMAGE " & _
+                   " ,A.STATUS " & _
+                   " ,DATE_FORMAT(A.STATUS_DATE, '%d/%m/%Y') STATUS_DATE " & _
+                   " ,A.STATUS_DETAIL " & _
+                   " ,DATE_FORMAT(A.INSTALL_DATE, '%d/%m/%Y') INSTALL_DATE " & _
+                   " ,A.CANCEL_FLAG " & _
+                   " ,A.OLD_ASSET_CODE " & _
+                   " ,D.DEPRE_TYPE " & _
+                   " ,D.DEPRE_RATE " & _
+                   " ,DATE_FORMAT(D.DEPRE_DATE, '%d/%m/%Y') DEPRE_DATE " & _
+                   " ,D.DEPRE_TOTAL " & _
+                   " ,D.DIV_FLAG " & _
+                   " ,D.SCRAP_VALUE " & _
+                   " ,D.SCRAP_FLAG " & _
+                   " ,D.TRANS_FLAG " & _
+                   " ,'' AC_CODE_NAME " & _
+                   " ,'' AC_CODE_DEPRE_NAME " & _
+                   " ,'' AC_CODE_ACC_NAME " & _
+                   " FROM ASSET_ITEM A LEFT JOIN ASSET_DEPRE_INFO D ON A.ASSET_CODE = D.ASSET_CODE " & _
+                   " WHERE (('" & sqlValue(lkupType.EditValue, True) & "' = 'All') OR (A.ASSET_TYPE = '" & sqlValue(lkupType.EditValue, True) & "')) " & _
+                   "AND (('" & sqlValue(lkupGroup.EditValue, True) & "' = 'All') OR (A.ASSET_GROUP = '" & sqlValue(lkupGroup.EditValue, True) & "'))  " & _
+                   "AND (('" & sqlValue(lkupLocation.EditValue, True) & "' = 'All') OR (A.ASSET_LOCATION = '" & sqlValue(lkupLocation.EditValue, True) & "'))  " & _
+                   "ORDER BY A.ASSET_CODE ASC "
+    End Function
+
     Private Sub btnFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFilter.Click
         ' Filtering runs only when all three lookups have text; otherwise the grid keeps its
         ' current rows.
@@ -141,49 +191,7 @@ Partial Public Class AM01
                 g.fillDataTableForSQL(sqlconn, Sql, assetTable)
                 sqlconn.Close()
             Else
-                sqlMysql = " SELECT " & _
-                       "A.ASSET_CODE " & _
-                       " ,A.ASSET_TYPE " & _
-                       " ,A.ASSET_GROUP " & _
-                       " ,A.ASSET_LOCATION " & _
-                       " ,A.RESP_USER_ID " & _
-                       " ,A.AC_CODE " & _
-                       " ,A.AC_CODE_DEPRE " & _
-                       " ,A.AC_CODE_ACC " & _
-                       " ,A.PURCHASE_CODE " & _
-                       " ,A.MODEL_THA " & _
-                       " ,A.MODEL_ENG " & _
-                       " ,A.QTY " & _
-                       " ,A.BUY_PRICE " & _
-                       " ,A.CAL_PRICE " & _
-                       " ,DATE_FORMAT(A.BUY_DATE, '%d/%m/%Y') BUY_DATE " & _
-                       " ,A.LIFE " & _
-                       " ,DATE_FORMAT(A.EXPIRE_DATE, '%d/%m/%Y') EXPIRE_DATE " & _
-                       " ,A.REFERENCE " & _
-                       " ,A.REMARK " & _
-                       " ,A.IMAGE " & _
-                       " ,A.STATUS " & _
-                       " ,DATE_FORMAT(A.STATUS_DATE, '%d/%m/%Y') STATUS_DATE " & _
-                       " ,A.STATUS_DETAIL " & _
-                       " ,DATE_FORMAT(A.INSTALL_DATE, '%d/%m/%Y') INSTALL_DATE " & _
-                       " ,A.CANCEL_FLAG " & _
-                       " ,A.OLD_ASSET_CODE " & _
-                       " ,D.DEPRE_TYPE " & _
-                       " ,D.DEPRE_RATE " & _
-                       " ,DATE_FORMAT(D.DEPRE_DATE, '%d/%m/%Y') DEPRE_DATE " & _
-                       " ,D.DEPRE_TOTAL " & _
-                       " ,D.DIV_FLAG " & _
-                       " ,D.SCRAP_VALUE " & _
-                       " ,D.SCRAP_FLAG " & _
-                       " ,D.TRANS_FLAG " & _
-                       " ,'' AC_CODE_NAME " & _
-                       " ,'' AC_CODE_DEPRE_NAME " & _
-                       " ,'' AC_CODE_ACC_NAME " & _
-                       " FROM ASSET_ITEM A LEFT JOIN ASSET_DEPRE_INFO D ON A.ASSET_CODE = D.ASSET_CODE " & _
-                       " WHERE (('" & sqlValue(lkupType.EditValue, True) & "' = 'All') OR (A.ASSET_TYPE = '" & sqlValue(lkupType.EditValue, True) & "')) " & _
-                       "AND (('" & sqlValue(lkupGroup.EditValue, True) & "' = 'All') OR (A.ASSET_GROUP = '" & sqlValue(lkupGroup.EditValue, True) & "'))  " & _
-                       "AND (('" & sqlValue(lkupLocation.EditValue, True) & "' = 'All') OR (A.ASSET_LOCATION = '" & sqlValue(lkupLocation.EditValue, True) & "'))  " & _
-                       "ORDER BY A.ASSET_CODE ASC "
+                sqlMysql = assetQueryForMySQL()
 
                 mysqlconn.Open()
                 g.fillDataTableForMySQL(mysqlconn, sqlMysql, assetTable)

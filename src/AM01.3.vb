@@ -129,61 +129,8 @@ Partial Public Class AM01
             g.fillDataTableForSQL(sqlconn, query, assetTable)
             sqlconn.Close()
         Else
-            ' The same columns for MySQL: DATE_FORMAT gives the dd/mm/yyyy text, and the three
-            ' lookup values go in as parameters.
-            Dim mysqlQuery As String = _
-                        " SELECT A.ASSET_CODE " & _
-                        " ,A.ASSET_TYPE " & _
-                        " ,A.ASSET_GROUP " & _
-                        " ,A.ASSET_LOCATION " & _
-                        " ,A.RESP_USER_ID " & _
-                        " ,A.AC_CODE " & _
-                        " ,A.AC_CODE_DEPRE " & _
-                        " ,A.AC_CODE_ACC " & _
-                        " ,A.PURCHASE_CODE " & _
-                        " ,A.MODEL_THA " & _
-                        " ,A.MODEL_ENG " & _
-                        " ,A.QTY " & _
-                        " ,A.BUY_PRICE " & _
-                        " ,A.CAL_PRICE " & _
-                        " ,DATE_FORMAT(A.BUY_DATE, '%d/%m/%Y') BUY_DATE " & _
-                        " ,A.LIFE " & _
-                        " ,DATE_FORMAT(A.EXPIRE_DATE, '%d/%m/%Y') EXPIRE_DATE " & _
-                        " ,A.REFERENCE " & _
-                        " ,A.REMARK " & _
-                        " ,A.IMAGE " & _
-                        " ,A.STATUS " & _
-                        " ,DATE_FORMAT(A.STATUS_DATE, '%d/%m/%Y') STATUS_DATE " & _
-                        " ,A.STATUS_DETAIL " & _
-                        " ,DATE_FORMAT(A.INSTALL_DATE, '%d/%m/%Y') INSTALL_DATE " & _
-                        " ,A.CANCEL_FLAG " & _
-                        " ,A.OLD_ASSET_CODE " & _
-                        " ,D.DEPRE_TYPE " & _
-                        " ,D.DEPRE_RATE " & _
-                        " ,DATE_FORMAT(D.DEPRE_DATE, '%d/%m/%Y') DEPRE_DATE " & _
-                        " ,D.DEPRE_TOTAL " & _
-                        " ,D.DIV_FLAG " & _
-                        " ,D.SCRAP_VALUE " & _
-                        " ,D.SCRAP_FLAG " & _
-                        " ,D.TRANS_FLAG " & _
-                        " ,'' AC_CODE_NAME " & _
-                        " ,'' AC_CODE_DEPRE_NAME " & _
-                        " ,'' AC_CODE_ACC_NAME " & _
-                        " FROM ASSET_ITEM A LEFT JOIN ASSET_DEPRE_INFO D ON A.ASSET_CODE = D.ASSET_CODE " & _
-                        " WHERE ((?ASSET_TYPE = 'All') OR (A.ASSET_TYPE = ?ASSET_TYPE)) " & _
-                        "AND ((?ASSET_GROUP = 'All') OR (A.ASSET_GROUP = ?ASSET_GROUP)) " & _
-                        "AND ((?ASSET_LOCATION = 'All') OR (A.ASSET_LOCATION = ?ASSET_LOCATION)) " & _
-                        "ORDER BY A.ASSET_CODE ASC "
-
-            Dim mysqlCmd As MySqlCommand = mysqlconn.CreateCommand
-            mysqlCmd.CommandText = mysqlQuery
-            mysqlCmd.Parameters.AddWithValue("?ASSET_TYPE", lkupType.EditValue.ToString)
-            mysqlCmd.Parameters.AddWithValue("?ASSET_GROUP", lkupGroup.EditValue.ToString)
-            mysqlCmd.Parameters.AddWithValue("?ASSET_LOCATION", lkupLocation.EditValue.ToString)
             mysqlconn.Open()
-            assetTable.Clear()
-            Dim mysqlAdapter As New MySqlDataAdapter(mysqlCmd)
-            mysqlAdapter.Fill(assetTable)
+            g.fillDataTableForMySQL(mysqlconn, assetQueryForMySQL(), assetTable)
             mysqlconn.Close()
         End If
 
