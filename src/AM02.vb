@@ -37,6 +37,21 @@ Public Class AM02
         g.enableAllMenu()
     End Sub
 
+    ''' <summary>
+    ''' The question asked when no period was processed yet: start from the earliest buy month
+    ''' and year (Yes), or from the current month (No).
+    ''' </summary>
+    Private Function firstRunMessage(ByVal tempMonthNoMin As String, ByVal tempYearNoMin As String) As String
+        Dim tempMessage As String
+        tempMessage = "ไม่พบการประมวลผลใดๆก่อนหน้านี้ ระบบจึงจะทำการเริ่มต้นประมวลผลจาก" & vbNewLine
+        tempMessage &= "เดือนและปีที่ซื้อของทรัพย์สิน ที่น้อยที่สุดในฐานข้อมูล ซึ่งก็คือเดือน " & tempMonthNoMin & " และปี " & tempYearNoMin & vbNewLine
+        tempMessage &= "โดยระบบจะนำเอาทรัพย์สินที่ซื้อในเดือนและปีนี้มาเริ่มต้นคำนวณเป็นงวดแรก" & vbNewLine
+        tempMessage &= "และการประมวลผลครั้งถัดไปก็จะเพิ่มขึ้นไปครั้งละ 1 เดือน" & vbNewLine & vbNewLine
+        tempMessage &= "หากยอมรับการประมวลผลดังกล่าว กด Yes" & vbNewLine
+        tempMessage &= "หากต้องการเริ่มงวดแรกจากเดือนและปีปัจจุบัน กด No"
+        Return tempMessage
+    End Function
+
     'To Select Number of record to be processed
     Private Sub loadTotalRecord()
         firstTimeFlag = False
@@ -75,7 +90,6 @@ Public Class AM02
                 ' after _month_no/_year_no, or the current month for "0"/"0": so Yes keeps the month
                 ' before the earliest buy month (e.g. 3/2023 gives "02"/"2023").
                 If _month_no.Trim.Equals("") Then
-                    Dim tempMessage As String = ""
                     Dim tempMonthNoMin As String = ""
                     Dim tempYearNoMin As String = ""
                     Dim monYear As MySqlCommand = mysqlconn.CreateCommand
@@ -86,13 +100,7 @@ Public Class AM02
                         tempYearNoMin = monYearRs.Item("NEW_YEAR").ToString
                     End If
                     monYearRs.Close()
-                    tempMessage = "ไม่พบการประมวลผลใดๆก่อนหน้านี้ ระบบจึงจะทำการเริ่มต้นประมวลผลจาก" & vbNewLine
-                    tempMessage &= "เดือนและปีที่ซื้อของทรัพย์สิน ที่น้อยที่สุดในฐานข้อมูล ซึ่งก็คือเดือน " & tempMonthNoMin & " และปี " & tempYearNoMin & vbNewLine
-                    tempMessage &= "โดยระบบจะนำเอาทรัพย์สินที่ซื้อในเดือนและปีนี้มาเริ่มต้นคำนวณเป็นงวดแรก" & vbNewLine
-                    tempMessage &= "และการประมวลผลครั้งถัดไปก็จะเพิ่มขึ้นไปครั้งละ 1 เดือน" & vbNewLine & vbNewLine
-                    tempMessage &= "หากยอมรับการประมวลผลดังกล่าว กด Yes" & vbNewLine
-                    tempMessage &= "หากต้องการเริ่มงวดแรกจากเดือนและปีปัจจุบัน กด No"
-                    If g.sendYesNo(tempMessage) = Windows.Forms.DialogResult.Yes Then
+                    If g.sendYesNo(firstRunMessage(tempMonthNoMin, tempYearNoMin)) = Windows.Forms.DialogResult.Yes Then
                         nextMonthNum = CInt(tempMonthNoMin)
                         nextYearNum = CInt(tempYearNoMin)
                         Dim before As Date = New Date(nextYearNum, nextMonthNum, 1).AddMonths(-1)
@@ -209,12 +217,7 @@ Public Class AM02
                 ' ends up in the Catch.
                 monYearRs.Close()
                 tempMessage = ""
-                tempMessage = "ไม่พบการประมวลผลใดๆก่อนหน้านี้ ระบบจึงจะทำการเริ่มต้นประมวลผลจาก" & vbNewLine
-                tempMessage &= "เดือนและปีที่ซื้อของทรัพย์สิน ที่น้อยที่สุดในฐานข้อมูล ซึ่งก็คือเดือน " & tempMonthNoMin & " และปี " & tempYearNoMin & vbNewLine
-                tempMessage &= "โดยระบบจะนำเอาทรัพย์สินที่ซื้อในเดือนและปีนี้มาเริ่มต้นคำนวณเป็นงวดแรก" & vbNewLine
-                tempMessage &= "และการประมวลผลครั้งถัดไปก็จะเพิ่มขึ้นไปครั้งละ 1 เดือน" & vbNewLine & vbNewLine
-                tempMessage &= "หากยอมรับการประมวลผลดังกล่าว กด Yes" & vbNewLine
-                tempMessage &= "หากต้องการเริ่มงวดแรกจากเดือนและปีปัจจุบัน กด No"
+                tempMessage = firstRunMessage(tempMonthNoMin, tempYearNoMin)
                 ' Yes starts from the earliest buy period, No from the current month. Either way
                 ' that period itself becomes the "next" period to fetch.
                 If g.sendYesNo(tempMessage) = Windows.Forms.DialogResult.Yes Then
@@ -476,63 +479,44 @@ Public Class AM02
     ''' and the year gets 4 digits. No row, or empty values, gives "-" on screen and empty numbers.
     ''' </summary>
     Private Sub initialData()
+        ' The same reading serves both servers; only the connection and the query differ.
+        Dim conn As IDbConnection = sqlconn
+        Dim query As String = monthYearSql
+        If My.Settings.selectedServer <> "SQL Server" Then
+            conn = mysqlconn
+            query = monthYearmySql
+        End If
 
-        If My.Settings.selectedServer = "SQL Server" Then
-            sqlconn.Open()
+        conn.Open()
 
-            Try
-                Dim cmd As SqlCommand = sqlconn.CreateCommand
-                cmd.CommandText = monthYearSql
-                Dim rd As SqlDataReader = cmd.ExecuteReader
-                If rd.Read Then
-                    If rd.Item("DEPRE_MONTH").ToString = "" And rd.Item("DEPRE_YEAR").ToString = "" Then
-                        _month = "-"
-                        _month_no = ""
-                        _year = "-"
-                        _year_no = ""
-                    Else
-                        _month = g.getMonthName(rd.Item("DEPRE_MONTH").ToString.PadLeft(2, "0"), "ENG")
-                        _month_no = rd.Item("DEPRE_MONTH").ToString.PadLeft(2, "0")
-                        _year = rd.Item("DEPRE_YEAR").ToString.PadLeft(4, "0")
-                        _year_no = rd.Item("DEPRE_YEAR").ToString.PadLeft(4, "0")
-                    End If
-                Else
+        Try
+            Dim cmd As IDbCommand = conn.CreateCommand
+            cmd.CommandText = query
+            Dim rd As IDataReader = cmd.ExecuteReader
+            If rd.Read Then
+                If rd.Item("DEPRE_MONTH").ToString = "" And rd.Item("DEPRE_YEAR").ToString = "" Then
                     _month = "-"
                     _month_no = ""
                     _year = "-"
                     _year_no = ""
-                End If
-                rd.Close()
-            Catch ex As Exception
-                g.sendError(ex.Message)
-            Finally
-                sqlconn.Close()
-            End Try
-        Else
-            mysqlconn.Open()
-
-            Try
-                Dim cmd As MySqlCommand = mysqlconn.CreateCommand
-                cmd.CommandText = monthYearmySql
-                Dim rd As MySqlDataReader = cmd.ExecuteReader
-                If rd.Read Then
+                Else
                     _month = g.getMonthName(rd.Item("DEPRE_MONTH").ToString.PadLeft(2, "0"), "ENG")
                     _month_no = rd.Item("DEPRE_MONTH").ToString.PadLeft(2, "0")
                     _year = rd.Item("DEPRE_YEAR").ToString.PadLeft(4, "0")
                     _year_no = rd.Item("DEPRE_YEAR").ToString.PadLeft(4, "0")
-                Else
-                    _month = "-"
-                    _month_no = ""
-                    _year = "-"
-                    _year_no = ""
                 End If
-                rd.Close()
-            Catch ex As Exception
-                g.sendError(ex.Message)
-            Finally
-                mysqlconn.Close()
-            End Try
-        End If
+            Else
+                _month = "-"
+                _month_no = ""
+                _year = "-"
+                _year_no = ""
+            End If
+            rd.Close()
+        Catch ex As Exception
+            g.sendError(ex.Message)
+        Finally
+            conn.Close()
+        End Try
 
         tbxMonth.Text = _month
         tbxYear.Text = _year
