@@ -262,14 +262,20 @@ Public Class AM05
         tbxRemark.Text = assetGridView.GetFocusedRowCellValue("REMARK").ToString
         ' Kept for P_OLD_LOCATION and the confirmation text.
         _old_location = assetGridView.GetFocusedRowCellValue("ASSET_LOCATION").ToString
+        showHolderAndLocation(assetGridView.GetFocusedRowCellValue("RESP_USER_ID").ToString, _old_location)
+    End Sub
 
-        If assetGridView.GetFocusedRowCellValue("RESP_USER_ID").ToString = "" Then
+    ''' <summary>
+    ''' Shows the asset's responsible user and location by their IDs, for a chosen row and a typed code.
+    ''' </summary>
+    Private Sub showHolderAndLocation(ByVal respUserId As String, ByVal locationId As String)
+        If respUserId = "" Then
             lblUserID.Text = "-"
             lblUserName.Text = "-"
         Else
             If userTable.Rows.Count > 0 Then
                 Dim dr() As DataRow
-                dr = userTable.Select("USER_ID = '" & assetGridView.GetFocusedRowCellValue("RESP_USER_ID").ToString & "'", "")
+                dr = userTable.Select("USER_ID = '" & respUserId & "'", "")
                 If dr.Length > 0 Then
                     lblUserID.Text = dr(0)("USER_ID").ToString
                     lblUserName.Text = dr(0)("USER_FULLNAME").ToString
@@ -279,7 +285,7 @@ Public Class AM05
 
         If locationTable.Rows.Count > 0 Then
             Dim dr() As DataRow
-            dr = locationTable.Select("LOCATION_ID = '" & assetGridView.GetFocusedRowCellValue("ASSET_LOCATION").ToString & "'", "")
+            dr = locationTable.Select("LOCATION_ID = '" & locationId & "'", "")
             If dr.Length > 0 Then
                 lblLocation.Text = dr(0)("LOCATION_NAME_ENG").ToString
             Else
@@ -390,15 +396,9 @@ Public Class AM05
             mysqlconn.Close()
         End If
 
-        ' A typed code shows its holder and location as a chosen row does (getItemInfo): btnMove_Click
-        ' sends lblUserID as the old user.
-        If found Then
-            Dim dr() As DataRow = userTable.Select("USER_ID = '" & lblUserID.Text & "'", "")
-            lblUserName.Text = If(dr.Length > 0, dr(0)("USER_FULLNAME").ToString, "-")
-            If lblUserID.Text = "" Then lblUserID.Text = "-"
-            dr = locationTable.Select("LOCATION_ID = '" & _old_location & "'", "")
-            lblLocation.Text = If(dr.Length > 0, dr(0)("LOCATION_NAME_ENG").ToString, "-")
-        End If
+        ' A typed code shows its holder and location as a chosen row does: btnMove_Click sends
+        ' lblUserID as the old user.
+        If found Then showHolderAndLocation(lblUserID.Text, _old_location)
         ' found is also False when the query threw, so the error message is followed by the
         ' not-found message and a cleared form.
         If found = False Then
