@@ -2,20 +2,13 @@ Imports System.Reflection
 
 ''' <summary>The asset register (AM01) and asset movement (AM05), opened from main's menu on MariaDB.</summary>
 Public Class AssetTests
-    Implements IDisposable
+    Inherits ScreenTest
 
     Public Sub New()
-        ResetDatabase()
         Execute("INSERT INTO ASSET_TYPE (TYPE_ID, TYPE_NAME_ENG) VALUES ('2', 'Computer')")
         Execute("INSERT INTO ASSET_GROUP (GROUP_ID, TYPE_ID, GROUP_NAME_ENG) VALUES ('20001', '2', 'Notebook')")
         Execute("INSERT INTO ASSET_LOCATION (LOCATION_ID, LOCATION_NAME_ENG) VALUES ('L01', 'Office'), ('L02', 'Store')")
         Execute("INSERT INTO ASSET_USER (USER_ID, USER_FIRSTNAME, USER_LASTNAME) VALUES ('U01', 'Somchai', 'Dee')")
-        Messages.Clear()
-        Answer = DialogResult.Yes
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
     End Sub
 
     ''' <summary>Raises a control's Leave event, as moving the focus away does.</summary>

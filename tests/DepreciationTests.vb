@@ -5,20 +5,13 @@
 ''' 10,000 x 40% / 12 = 333.33 a month in 2023, (10,000 - 3,999.96) x 40% / 12 = 200.00 in 2024.
 ''' </summary>
 Public Class DepreciationTests
-    Implements IDisposable
+    Inherits ScreenTest
 
     Public Sub New()
-        ResetDatabase()
-        Messages.Clear()
-        Answer = DialogResult.Yes
         Execute("INSERT INTO ASSET_TYPE (TYPE_ID, TYPE_NAME_THA, TYPE_NAME_ENG) VALUES ('2', 'คอมพิวเตอร์', 'Computer')")
         AddAsset("A001", 12001, 1, "EX", "SL", 5, "2023-03-15")
         AddAsset("A002", 10000, 0, "IN", "DB", 5, "2023-01-10")
         Login()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
     End Sub
 
     <Fact>

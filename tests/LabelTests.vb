@@ -1,9 +1,8 @@
 ''' <summary>The asset label system (AM04), opened from main's menu on MariaDB.</summary>
 Public Class LabelTests
-    Implements IDisposable
+    Inherits ScreenTest
 
     Public Sub New()
-        ResetDatabase()
         Execute("INSERT INTO ASSET_TYPE (TYPE_ID, TYPE_NAME_ENG) VALUES ('2', 'Computer')")
         Execute("INSERT INTO ASSET_GROUP (GROUP_ID, TYPE_ID, GROUP_NAME_ENG) VALUES ('20001', '2', 'Notebook')")
         Execute("INSERT INTO ASSET_LOCATION (LOCATION_ID, LOCATION_NAME_ENG) VALUES ('L01', 'Office')")
@@ -11,11 +10,6 @@ Public Class LabelTests
             Execute("INSERT INTO ASSET_ITEM (ASSET_CODE, ASSET_TYPE, ASSET_GROUP, ASSET_LOCATION, AC_CODE, MODEL_THA, BUY_DATE, STATUS) " &
                     "VALUES (?p0, '2', '20001', 'L01', 'AC1', ?p1, ?p2, '0')", "20001-0000" & i, "Notebook " & i, New Date(2024, i, 15))
         Next
-        Messages.Clear()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
     End Sub
 
     Private Shared Function OpenAM04() As AM04

@@ -3,17 +3,7 @@ Imports ASSET_MANAGER
 
 ''' <summary>Master data, system users, options and tools, through main's menu on MariaDB.</summary>
 Public Class MasterDataTests
-    Implements IDisposable
-
-    Public Sub New()
-        ResetDatabase()
-        Messages.Clear()
-        Answer = DialogResult.Yes
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits ScreenTest
 
     ''' <summary>Types the values into the fields, in order, then clicks the button.</summary>
     Private Sub Enter(ByVal button As Button, ByVal fields() As Control, ByVal ParamArray values() As String)

@@ -4,11 +4,9 @@
 ''' March 2023) and A002 (SL, price 6,000 IN, 100 a month from July 2024).
 ''' </summary>
 Public Class ReportTests
-    Implements IDisposable
+    Inherits ScreenTest
 
     Public Sub New()
-        ResetDatabase()
-        Messages.Clear()
         Execute("INSERT INTO ASSET_TYPE (TYPE_ID, TYPE_NAME_THA, TYPE_NAME_ENG) VALUES ('2', 'คอมพิวเตอร์', 'Computer')")
         Execute("INSERT INTO ASSET_GROUP (GROUP_ID, TYPE_ID, GROUP_NAME_THA, GROUP_NAME_ENG) VALUES ('21', '2', 'โน้ตบุ๊ก', 'Notebook'), ('22', '2', 'จอ', 'Monitor')")
         Execute("INSERT INTO ASSET_LOCATION (LOCATION_ID, LOCATION_NAME_THA, LOCATION_NAME_ENG) VALUES ('L1', 'บัญชี', 'Accounting'), ('L2', 'คลัง', 'Store')")
@@ -27,10 +25,6 @@ Public Class ReportTests
         Execute("INSERT INTO ASSET_MOVEMENT_HISTORY (ASSET_CODE, OLD_LOCATION, NEW_LOCATION, OLD_USER, NEW_USER, TRANSFER_DATE, USER_ID) VALUES " &
                 "('A001', 'L1', 'L2', 'U1', 'U2', '2024-05-02', 'ADMIN'), ('A002', 'L2', 'L1', '-', 'U1', '2024-06-10', 'ADMIN')")
         Login()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
     End Sub
 
     <Fact>

@@ -1,15 +1,6 @@
 ''' <summary>The SQL-Server-only screens, opened from main's menu on MariaDB: the parts that run without the server.</summary>
 Public Class SqlServerScreensTests
-    Implements IDisposable
-
-    Public Sub New()
-        ResetDatabase()
-        Messages.Clear()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits ScreenTest
 
     ''' <summary>Types text into a cell of a grid, as a user does, and leaves the cell.</summary>
     Private Shared Sub TypeInCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal text As String)

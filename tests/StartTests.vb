@@ -1,15 +1,6 @@
 ''' <summary>The start: log-in on the MariaDB entry of ServerConfig.ini.</summary>
 Public Class StartTests
-    Implements IDisposable
-
-    Public Sub New()
-        ResetDatabase()
-        Messages.Clear()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits ScreenTest
 
     <Fact>
     Public Sub LoginOnMariaDBTakesTheMySqlBranch()

@@ -142,3 +142,21 @@ Friend Module TestHost
     End Sub
 
 End Module
+
+''' <summary>
+''' Each test starts on a fresh database with no messages read and Yes as the answer, and closes
+''' every window when it ends.
+''' </summary>
+Public MustInherit Class ScreenTest
+    Implements IDisposable
+
+    Protected Sub New()
+        ResetDatabase()
+        Messages.Clear()
+        Answer = DialogResult.Yes
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+    End Sub
+End Class
