@@ -254,6 +254,7 @@ Partial Public Class AM01
         tbxReference.Text = ""
         tbxRemark.Text = ""
         imgSample.Image = Nothing
+        imagePath = ""
         tbxBuyPrice.Text = ""
         tbxCalcPrice.Text = ""
         tbxScrapValue.Text = My.Settings.defScrapValue

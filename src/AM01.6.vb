@@ -161,6 +161,7 @@ Partial Public Class AM01
         tbxBuyDate.Text = assetGridView.GetFocusedRowCellValue("BUY_DATE").ToString
         tbxLife.Text = assetGridView.GetFocusedRowCellValue("LIFE").ToString
         tbxExpireDate.Text = assetGridView.GetFocusedRowCellValue("EXPIRE_DATE").ToString
+        spinQty.Value = assetGridView.GetFocusedRowCellValue("QTY").ToString
         tbxReference.Text = assetGridView.GetFocusedRowCellValue("REFERENCE").ToString
         tbxRemark.Text = assetGridView.GetFocusedRowCellValue("REMARK").ToString
 

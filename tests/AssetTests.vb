@@ -32,8 +32,9 @@ Public Class AssetTests
         Return Open(Of AM05)()
     End Function
 
-    ''' <summary>New, the fields of one asset in group 20001 at L01, then Save.</summary>
-    Private Shared Sub SaveNew(ByVal f As AM01, ByVal model As String)
+    ''' <summary>New, the fields of one asset in group 20001 at L01, then Save. A picture file is
+    ''' taken as btnBrowse's dialog takes it.</summary>
+    Private Shared Sub SaveNew(ByVal f As AM01, ByVal model As String, Optional ByVal qty As Integer = 1, Optional ByVal picture As String = "")
         f.btnNew.PerformClick()
         f.lkupType.EditValue = "2"
         f.lkupGroup.EditValue = "20001"
@@ -46,6 +47,11 @@ Public Class AssetTests
         f.tbxScrapValue.Text = "1"
         f.tbxBuyPrice.Text = "12,001.000"
         f.tbxCalcPrice.Text = "12,001.000"
+        f.spinQty.Value = qty
+        If picture <> "" Then
+            GetType(AM01).GetField("imagePath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, picture)
+            f.imgSample.Image = New Bitmap(picture)
+        End If
         f.btnSave.PerformClick()
         Pump()
     End Sub
@@ -65,9 +71,15 @@ Public Class AssetTests
     <Fact>
     Public Sub TwoAssetsInOneGroupGetTwoRunningNumbers()
         Dim f = OpenAM01()
-        SaveNew(f, "Notebook A")
+        Dim picture = IO.Path.Combine(IO.Path.GetTempPath(), "am01-picture.png")
+        Using bmp As New Bitmap(8, 8)
+            bmp.Save(picture, Imaging.ImageFormat.Png)
+        End Using
+        SaveNew(f, "Notebook A", picture:=picture)
         SaveNew(f, "Notebook B")
         Assert.Equal({"บันทึกข้อมูลเรียบร้อย", "บันทึกข้อมูลเรียบร้อย"}, Messages.ToArray)
+        ' the picture stays with the first asset; ADD NEW clears it for the second
+        Assert.Equal("1 0", Scalar("SELECT CONCAT_WS(' ', MAX(ASSET_CODE = '20001-0001'), MAX(ASSET_CODE = '20001-0002')) FROM ASSET_ITEM WHERE IMAGE IS NOT NULL"))
         Assert.Equal("Notebook A", Scalar("SELECT MODEL_ENG FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'"))
         Assert.Equal("Notebook B", Scalar("SELECT MODEL_ENG FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0002'"))
         Assert.Equal("SL 20.00 1.000 IN", Scalar("SELECT CONCAT_WS(' ', DEPRE_TYPE, DEPRE_RATE, SCRAP_VALUE, SCRAP_FLAG) FROM ASSET_DEPRE_INFO WHERE ASSET_CODE = '20001-0002'"))
@@ -79,17 +91,18 @@ Public Class AssetTests
     <Fact>
     Public Sub EditedAssetShowsItsChangeAfterFilter()
         Dim f = OpenAM01()
-        SaveNew(f, "Notebook A")
+        SaveNew(f, "Notebook A", qty:=2)
         SaveNew(f, "Notebook B")
         FilterAndSelect({f.lkupType, f.lkupGroup, f.lkupLocation}, f.btnFilter, f.assetGridView, "20001-0001")
         Assert.Equal("0001", f.tbxAssetNo.Text)
+        Assert.Equal(2D, f.spinQty.Value)
         f.tbxModelEN.Text = "Notebook A, new battery"
         f.btnSave.PerformClick()
         Pump()
         FilterAndSelect({f.lkupType, f.lkupGroup, f.lkupLocation}, f.btnFilter, f.assetGridView, "20001-0001")
         Assert.Equal("Notebook A, new battery", f.tbxModelEN.Text)
         ' saved with the filter lookups on "All": type, group and location stay
-        Assert.Equal("2 20001 L01", Scalar("SELECT CONCAT_WS(' ', ASSET_TYPE, ASSET_GROUP, ASSET_LOCATION) FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'"))
+        Assert.Equal("2 20001 L01 2", Scalar("SELECT CONCAT_WS(' ', ASSET_TYPE, ASSET_GROUP, ASSET_LOCATION, QTY) FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'"))
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM ASSET_ITEM")))
     End Sub
 

@@ -192,6 +192,14 @@ Public Class MasterDataTests
         Assert.Equal("เปลี่ยนแปลงรหัสผ่านเรียบร้อย", LastMessage())
         Assert.Equal("n1", Scalar("SELECT PASSWORD FROM ASSET_SYSTEM_USER WHERE USER_ID = 'U1'"))
         Assert.True(m.Enabled)
+        ' the first login, seeded without an asset user, changes its own password too
+        f.tbxUserID.Text = "ADMIN"
+        LeaveField(f.tbxUserID)
+        f.btnChangePass.PerformClick()
+        Pump()
+        sp = Open(Of SP01)()
+        Enter(sp.btnSave, {sp.tbxPassword, sp.tbxPasswordConf}, "a1", "a1")
+        Assert.Equal("a1", Scalar("SELECT PASSWORD FROM ASSET_SYSTEM_USER WHERE USER_ID = 'ADMIN'"))
 
         Execute("UPDATE ASSET_SYSTEM_USER SET LOGIN_FLAG = '*' WHERE USER_ID = 'U2'")
         f.tbxUserID.Text = "U2"

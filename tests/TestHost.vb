@@ -36,7 +36,7 @@ Friend Module TestHost
             For Each t In tables
                 Execute("DELETE FROM " & t)
             Next
-            Execute("INSERT INTO ASSET_SYSTEM_USER (USER_ID, PASSWORD, LEVEL) VALUES ('ADMIN', 'ADMIN', '0')")
+            Execute(IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "01_tables.sql")).Single(Function(l) l.StartsWith("INSERT INTO ASSET_SYSTEM_USER")).TrimEnd(";"c))
         End Using
     End Sub
 
