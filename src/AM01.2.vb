@@ -224,7 +224,7 @@ Partial Public Class AM01
                 calcNetPrice()
             Else
                 Dim r As System.Text.RegularExpressions.Regex = _
-                        New System.Text.RegularExpressions.Regex("(\d+)(.[0-9]{1,3})")
+                        New System.Text.RegularExpressions.Regex("^\d[\d,]*(\.[0-9]{1,3})?$")
 
                 If Not r.IsMatch(tbxBuyPrice.Text) Then
                     g.sendError("กรุณากรอกตัวเลขจำนวนเต็มหรือทศนิยมไม่เกิน 3 ตำแหน่ง")
@@ -283,7 +283,7 @@ Partial Public Class AM01
                 calcNetPrice()
             Else
                 Dim r As System.Text.RegularExpressions.Regex = _
-                        New System.Text.RegularExpressions.Regex("(\d+)(.[0-9]{1,3})")
+                        New System.Text.RegularExpressions.Regex("^\d[\d,]*(\.[0-9]{1,3})?$")
 
                 If Not r.IsMatch(tbxCalcPrice.Text) Then
                     g.sendError("กรุณากรอกตัวเลขจำนวนเต็มหรือทศนิยมไม่เกิน 3 ตำแหน่ง")
@@ -335,7 +335,13 @@ Partial Public Class AM01
                 tbxScrapValue.Text = ""
                 calcNetPrice()
             Else
-                Dim scrapPrice As Decimal = Convert.ToDecimal(tbxScrapValue.Text.Replace(",", ""))
+                Dim scrapPrice As Decimal
+                If Not Decimal.TryParse(tbxScrapValue.Text.Replace(",", ""), scrapPrice) Then
+                    g.sendError("กรุณากรอกตัวเลขจำนวนเต็มหรือทศนิยมไม่เกิน 3 ตำแหน่ง")
+                    tbxScrapValue.Text = ""
+                    tbxScrapValue.Focus()
+                    Exit Sub
+                End If
                 Dim buyPrice As Decimal
                 Dim calcPrice As Decimal
 
@@ -495,9 +501,9 @@ Partial Public Class AM01
             Dim currRow As Integer = assetGridView.FocusedRowHandle
             Dim nRow As Integer = FindGridRow(assetGridCtl, assetGridView, "ASSET_CODE", assetCode)
 
-            ' -999999 is the grid's invalid row handle, returned when no row holds the saved asset
-            ' code; focus then stays where the reload left it.
-            If Not nRow = -999999 Then
+            ' InvalidRowHandle is returned when no row holds the saved asset code; focus then stays
+            ' where the reload left it.
+            If Not nRow = DevExpress.XtraGrid.GridControl.InvalidRowHandle Then
                 assetGridView.FocusedRowHandle = nRow
             Else
                 assetGridView.FocusedRowHandle = currRow
@@ -519,7 +525,7 @@ Partial Public Class AM01
             ' right after.
             GridCtr.Tag = "FINDING"
 
-            If Not nRow = -999999 Then
+            If Not nRow = DevExpress.XtraGrid.GridControl.InvalidRowHandle Then
                 GridViewCtr.FocusedRowHandle = nRow
             End If
 
@@ -562,7 +568,7 @@ Partial Public Class AM01
 
                 Dim objImage As Image = New Bitmap(imagePath)
 
-                If objImage.Width > 1000 And objImage.Height > 1000 Then
+                If objImage.Width > 1000 Or objImage.Height > 1000 Then
                     MsgBox("ภาพมีขนาดใหญ่กว่า 1000 x 1000 pixels. กรุณาลดขนาดภาพเพื่อการแสดงผลที่เหมาะสม", MsgBoxStyle.Critical, "คำเตือน")
                     imagePath = ""
                 Else
@@ -572,8 +578,10 @@ Partial Public Class AM01
                     ' This local g shadows the form's g field for the rest of the block.
                     Dim g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp)
                     g.DrawImage(objImage, 0, 0, bmp.Width - 1, bmp.Height - 1)
+                    g.Dispose()
                     imgSample.Image = bmp
                 End If
+                objImage.Dispose()
             End If
         End If
 
