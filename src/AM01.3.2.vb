@@ -16,7 +16,7 @@ Partial Public Class AM01
         If Me.imageOpenDialog.ShowDialog = DialogResult.OK AndAlso (imageOpenDialog.FileName <> "" Or imageOpenDialog.FileName.Length > 0) Then
             Me.imagePath = imageOpenDialog.FileName
             Dim imageOrignal As System.Drawing.Image = New System.Drawing.Bitmap(Me.imagePath)
-            If imageOrignal.Width > 1000 And imageOrignal.Height > 1000 Then
+            If imageOrignal.Width > 1000 Or imageOrignal.Height > 1000 Then
                 MsgBox("ภาพมีขนาดใหญ่กว่า 1000 x 1000 pixels. กรุณาลดขนาดภาพเพื่อการแสดงผลที่เหมาะสม", MsgBoxStyle.Critical, "คำเตือน")
                 Me.imagePath = ""
             Else
@@ -25,8 +25,10 @@ Partial Public Class AM01
                 Dim b As New Bitmap(165, 96)
                 Dim g As Graphics = Graphics.FromImage(b)
                 g.DrawImage(imageOrignal, 0, 0, b.Width - 1, b.Height - 1)
+                g.Dispose()
                 Me.imgSample.Image = b
             End If
+            imageOrignal.Dispose()
         End If
     End Sub
 
@@ -76,10 +78,11 @@ Partial Public Class AM01
             pf.panel.AutoScroll = True
         Else
             pf.Height = img.Height + 20
-            pf.AutoScroll = False
-            pf.panel.AutoScroll = False
+            pf.AutoScroll = (img.Width > My.Computer.Screen.WorkingArea.Width)
+            pf.panel.AutoScroll = (img.Width > My.Computer.Screen.WorkingArea.Width)
         End If
         pf.ShowDialog()
+        img.Dispose()
     End Sub
 
 
