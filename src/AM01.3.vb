@@ -22,6 +22,7 @@ Partial Public Class AM01
         Else
             Dim f As New fullImage
             Dim Img As Image
+            Dim ms As MemoryStream = Nothing
 
             ' A non-empty imagePath means a file was picked but not saved yet, so the picture is
             ' reloaded from the dialog's file. Otherwise it is decoded from the IMAGE bytes of the
@@ -31,7 +32,7 @@ Partial Public Class AM01
             Else    'กรณีที่เป็นรูปที่เคยบันทึกเก็บไว้แล้ว
                 Dim k As Integer = assetGridView.GetSelectedRows(0)
                 Dim b As Byte() = assetGridView.GetFocusedRowCellValue("IMAGE")
-                Dim ms As New MemoryStream(b)
+                ms = New MemoryStream(b)
 
                 Img = New Bitmap(ms)
             End If
@@ -66,11 +67,16 @@ Partial Public Class AM01
             Else
                 ' For example, a 600 px tall picture gives a 620 px tall form.
                 f.Height = Img.Height + 20
-                f.AutoScroll = False
-                f.panel.AutoScroll = False
+                f.AutoScroll = Img.Width > My.Computer.Screen.WorkingArea.Width
+                f.panel.AutoScroll = Img.Width > My.Computer.Screen.WorkingArea.Width
             End If
 
             f.ShowDialog()
+            f.Dispose()
+            Img.Dispose()
+            If ms IsNot Nothing Then
+                ms.Dispose()
+            End If
         End If
     End Sub
 #End Region
