@@ -8,9 +8,8 @@ Partial Public Class AM01
 
     Private Function checkData() As Boolean
 
-        ' The three selection checks form one ElseIf chain, so each call examines only the first
-        ' of type, group or location that looks empty, or is still "All". The later ones are not
-        ' checked on that call.
+        ' The three selection checks are separate, so each call examines type, group and location
+        ' in turn whenever one looks empty, or is still "All".
         If lkupType.EditValue = "" Or lkupType.Text = "" Or lkupType.EditValue = "All" Or lkupType.Text = "All" Then
             ' The editor may still show blank or "All" when the value came from the grid row.
             ' _slct_Type is set from the focused row in getItemInfo, and a non-empty value lets
@@ -20,13 +19,15 @@ Partial Public Class AM01
                 lkupType.Focus()
                 Return False
             End If
-        ElseIf tbxAssetGroup.Text = "" Then
+        End If
+        If tbxAssetGroup.Text = "" Then
             If _slct_Group = "" Then
                 g.sendError("กรุณาเลือกกลุ่มของทรัพย์สิน [Asset Group]")
                 lkupGroup.Focus()
                 Return False
             End If
-        ElseIf lkupLocation.EditValue = "" Or lkupLocation.Text = "" Or lkupLocation.EditValue = "All" Or lkupLocation.Text = "All" Then
+        End If
+        If lkupLocation.EditValue = "" Or lkupLocation.Text = "" Or lkupLocation.EditValue = "All" Or lkupLocation.Text = "All" Then
             If _slct_Location = "" Then
                 g.sendError("กรุณาเลือกสถานที่เก็บทรัพย์สิน [Asset Location]")
                 lkupLocation.Focus()
@@ -92,7 +93,7 @@ Partial Public Class AM01
                 Return False
             End If
         ElseIf oldStatus <> "" AndAlso cmbStatus.SelectedIndex = 0 Then
-            If oldStatus = "5" Then
+            If oldStatus = "5" AndAlso tbxInstallDate.Text = "" Then
                 g.sendError("กรุณากรอกวันเดือนปีที่ติดตั้งเครื่องจักร [Install Date]")
                 tbxInstallDate.Focus()
                 Return False
@@ -117,7 +118,7 @@ Partial Public Class AM01
 
         Dim fs As FileStream
         fs = New FileStream(imagePath, FileMode.Open, FileAccess.Read)
-        Dim ByteImages(fs.Length) As Byte
+        Dim ByteImages(fs.Length - 1) As Byte
         fs.Read(ByteImages, 0, fs.Length)
         fs.Close()
 
@@ -136,6 +137,8 @@ Partial Public Class AM01
 
         If _slct_Group.Trim <> "" Then
             tbxAssetGroup.Text = _slct_Group
+        Else
+            tbxAssetGroup.Text = ""
         End If
 
         '---- DETAIL TAB ---------------------------------------------
@@ -232,7 +235,7 @@ Partial Public Class AM01
             rowIndex = rowHandles(0)
 
             img = DirectCast(assetGridView.GetRowCellValue(rowIndex, "IMAGE"), Byte())
-            ' A zero-length array leaves imgSample and imagePath as they were.
+            ' A zero-length array clears imgSample and imagePath.
             If img.Length > 0 Then
                 Dim ms As New MemoryStream(img)
                 Dim picimg As Bitmap = New Bitmap(ms)
@@ -243,7 +246,13 @@ Partial Public Class AM01
                 ' This local g shadows the form's generalClass field inside this block.
                 Dim g As Graphics = Graphics.FromImage(preimg)
                 g.DrawImage(picimg, 0, 0, preimg.Width - 1, preimg.Height - 1)
+                g.Dispose()
+                picimg.Dispose()
+                ms.Dispose()
                 imgSample.Image = preimg
+            Else
+                imagePath = ""
+                imgSample.Image = Nothing
             End If
         End If
 
