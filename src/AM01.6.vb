@@ -22,21 +22,20 @@ Partial Public Class AM01
                 Return False
             End If
         Else
-            ' Location is checked only when a type is chosen and the group box has text.
+            ' Location is checked only when a type is chosen.
             If tbxAssetGroup.Text = "" Then
                 If _slct_Group = "" Then
                     g.sendError("กรุณาเลือกกลุ่มของทรัพย์สิน [Asset Group]")
                     lkupGroup.Focus()
                     Return False
                 End If
-            Else
-                '===================================
-                If lkupLocation.EditValue = "" Or lkupLocation.Text = "" Or lkupLocation.EditValue = "All" Or lkupLocation.Text = "All" Then
-                    If _slct_Location = "" Then
-                        g.sendError("กรุณาเลือกสถานที่เก็บทรัพย์สิน [Asset Location]")
-                        lkupLocation.Focus()
-                        Return False
-                    End If
+            End If
+            '===================================
+            If lkupLocation.EditValue = "" Or lkupLocation.Text = "" Or lkupLocation.EditValue = "All" Or lkupLocation.Text = "All" Then
+                If _slct_Location = "" Then
+                    g.sendError("กรุณาเลือกสถานที่เก็บทรัพย์สิน [Asset Location]")
+                    lkupLocation.Focus()
+                    Return False
                 End If
             End If
         End If
@@ -101,7 +100,7 @@ Partial Public Class AM01
             ' An empty oldStatus skips the return-to-normal rules below.
             If oldStatus <> "" Then
                 If cmbStatus.SelectedIndex = 0 Then
-                    If oldStatus = "5" Then
+                    If oldStatus = "5" And tbxInstallDate.Text = "" Then
                         g.sendError("กรุณากรอกวันเดือนปีที่ติดตั้งเครื่องจักร [Install Date]")
                         tbxInstallDate.Focus()
                         Return False
@@ -124,9 +123,9 @@ Partial Public Class AM01
     ''' </summary>
     Private Function getImage() As Byte()
         Dim fs As New System.IO.FileStream(imagePath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        ' A Visual Basic array bound is the last index, so the array holds one byte more than the
-        ' file and ends with an unread zero.
-        Dim picbyte(CInt(fs.Length)) As Byte
+        ' A Visual Basic array bound is the last index, so the bound is one less than the file
+        ' length.
+        Dim picbyte(CInt(fs.Length) - 1) As Byte
 
         fs.Read(picbyte, 0, CInt(fs.Length))
         fs.Close()
@@ -142,9 +141,10 @@ Partial Public Class AM01
         _slct_Type = assetGridView.GetFocusedRowCellValue("ASSET_TYPE").ToString
         _slct_Group = assetGridView.GetFocusedRowCellValue("ASSET_GROUP").ToString
         _slct_Location = assetGridView.GetFocusedRowCellValue("ASSET_LOCATION").ToString
-        ' A blank group leaves the previous text in tbxAssetGroup.
         If _slct_Group.Trim <> "" Then
             tbxAssetGroup.Text = _slct_Group
+        Else
+            tbxAssetGroup.Text = ""
         End If
         ' Under .NET Framework the string passed to Split becomes its first character, so the code
         ' is split on that one character and the piece after its first occurrence becomes the
@@ -238,7 +238,7 @@ Partial Public Class AM01
             Dim index As Integer = assetGridView.GetSelectedRows(0)
             Dim imageData As Byte() = assetGridView.GetRowCellValue(index, "IMAGE")
 
-            ' An empty array leaves the previous picture and imagePath untouched.
+            ' An empty array clears the picture and imagePath.
             If imageData.Length > 0 Then
                 Dim ms As New MemoryStream(imageData)
                 Dim bm As New Bitmap(ms)
@@ -249,7 +249,13 @@ Partial Public Class AM01
                 ' This local g hides the form's g field until End If.
                 Dim g As Graphics = Graphics.FromImage(bm2)
                 g.DrawImage(bm, 0, 0, bm2.Width - 1, bm2.Height - 1)
+                g.Dispose()
+                bm.Dispose()
+                ms.Dispose()
                 imgSample.Image = bm2
+            Else
+                imagePath = ""
+                imgSample.Image = Nothing
             End If
         End If
     End Sub

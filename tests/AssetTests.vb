@@ -80,6 +80,7 @@ Public Class AssetTests
         Assert.Equal({"บันทึกข้อมูลเรียบร้อย", "บันทึกข้อมูลเรียบร้อย"}, Messages.ToArray)
         ' the picture stays with the first asset; ADD NEW clears it for the second
         Assert.Equal("20001-0001", Scalar("SELECT GROUP_CONCAT(ASSET_CODE) FROM ASSET_ITEM WHERE IMAGE IS NOT NULL"))
+        Assert.Equal(New IO.FileInfo(picture).Length, CLng(Scalar("SELECT LENGTH(IMAGE) FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'")))
         Assert.Equal("Notebook A", Scalar("SELECT MODEL_ENG FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0001'"))
         Assert.Equal("Notebook B", Scalar("SELECT MODEL_ENG FROM ASSET_ITEM WHERE ASSET_CODE = '20001-0002'"))
         Assert.Equal("SL 20.00 1.000 IN", Scalar("SELECT CONCAT_WS(' ', DEPRE_TYPE, DEPRE_RATE, SCRAP_VALUE, SCRAP_FLAG) FROM ASSET_DEPRE_INFO WHERE ASSET_CODE = '20001-0002'"))
