@@ -75,14 +75,14 @@ Public Class AM02
         Try
             'เช็ควาเคยมีการประมวลผลหรือไม่
             Dim sqlcmd As SqlCommand = sqlconn.CreateCommand()
-            ' AND binds tighter than OR, so the ASSET_TYPE and STATUS conditions apply only to the
-            ' second bracketed branch. Assets with no DEPRE_DATE match on start month and year
-            ' alone.
+            ' The outer brackets make the ASSET_TYPE and STATUS conditions apply to both bracketed
+            ' branches. Assets with no DEPRE_DATE match on start month and year together with
+            ' those conditions.
             sqlcmd.CommandText = " SELECT I.ASSET_CODE " & _
                                 " FROM ASSET_ITEM I  " & _
                                 " LEFT JOIN ASSET_DEPRE_INFO AD ON I.ASSET_CODE = AD.ASSET_CODE  " & _
                                 " WHERE  " & _
-                                " (  " & _
+                                " ( (  " & _
                                 "	AD.DEPRE_DATE IS NULL  " & _
                                 "	AND  " & _
                                 "	(CASE WHEN I.INSTALL_DATE IS NULL THEN MONTH(I.BUY_DATE) ELSE MONTH(I.INSTALL_DATE) END) = CONVERT(INT, @P_BEGIN_MONTH)  " & _
@@ -93,7 +93,7 @@ Public Class AM02
                                 "	AND  " & _
                                 "	MONTH(AD.DEPRE_DATE) = CONVERT(INT, @P_MONTH)  " & _
                                 "	AND  " & _
-                                "	YEAR(AD.DEPRE_DATE) = CONVERT(INT, @P_YEAR)	  )  " & _
+                                "	YEAR(AD.DEPRE_DATE) = CONVERT(INT, @P_YEAR)	  ) )  " & _
                                 "AND I.ASSET_TYPE <> '1'  " & _
                                 "AND I.STATUS = '0' "
             sqlcmd.Parameters.AddWithValue("@P_MONTH", depre_month)
@@ -102,8 +102,8 @@ Public Class AM02
             sqlcmd.Parameters.AddWithValue("@P_BEGIN_YEAR", beginMonth)
             Dim reader1 As SqlDataReader = sqlcmd.ExecuteReader()
             ' Only the first row is read. A row whose first column is anything but the text "0"
-            ' means work exists. An empty result leaves the flag False and leads to the first-run
-            ' prompt below.
+            ' means work exists. An empty result with no history leaves the flag False and leads
+            ' to the first-run prompt below.
             If reader1.Read() Then
                 If reader1.Item(0).ToString() = "0" Then
                     _dataunavailable_flag = False
@@ -112,6 +112,7 @@ Public Class AM02
                 End If
             Else
                 lblStatus.Text = "ไม่พบรายการที่พร้อมประมวลผล"
+                If _month_no.Trim() <> "" Then _dataunavailable_flag = True
             End If
             reader1.Close()
 
@@ -166,7 +167,7 @@ Public Class AM02
                                     " FROM ASSET_ITEM I  " & _
                                     " LEFT JOIN ASSET_DEPRE_INFO AD ON I.ASSET_CODE = AD.ASSET_CODE  " & _
                                     " WHERE  " & _
-                                    " (  " & _
+                                    " ( (  " & _
                                     "	AD.DEPRE_DATE IS NULL  " & _
                                     "	AND  " & _
                                     "	(CASE WHEN I.INSTALL_DATE IS NULL THEN MONTH(I.BUY_DATE) ELSE MONTH(I.INSTALL_DATE) END) = CONVERT(INT, @P_BEGIN_MONTH)  " & _
@@ -177,7 +178,7 @@ Public Class AM02
                                     "	AND  " & _
                                     "	MONTH(AD.DEPRE_DATE) = CONVERT(INT, @P_MONTH)  " & _
                                     "	AND  " & _
-                                    "	YEAR(AD.DEPRE_DATE) = CONVERT(INT, @P_YEAR)	  )  " & _
+                                    "	YEAR(AD.DEPRE_DATE) = CONVERT(INT, @P_YEAR)	  ) )  " & _
                                     "AND I.ASSET_TYPE <> '1'  " & _
                                     "AND I.STATUS = '0' "
             sqlcmd1.Parameters.AddWithValue("@P_MONTH", depre_month)
@@ -308,8 +309,6 @@ Public Class AM02
         Else
 
             ' Calculate current month and year
-            mysqlconn.Open()
-            Dim sqlTran As MySqlTransaction = mysqlconn.BeginTransaction()
 
             Dim processMonth As String = ""
             Dim processYear As String = ""
@@ -344,6 +343,9 @@ Public Class AM02
                 End If
             End If
 
+
+            mysqlconn.Open()
+            Dim sqlTran As MySqlTransaction = mysqlconn.BeginTransaction()
 
             Try
 
@@ -446,33 +448,38 @@ Public Class AM02
 
         Dim sqlcmd As SqlCommand
 
+        If _month_no = "" Or _year_no = "" Then Exit Sub
+
         sqlconn.Open()
-        sqlcmd = sqlconn.CreateCommand()
+        Try
+            sqlcmd = sqlconn.CreateCommand()
 
-        ' These are the assets whose depreciation date falls in the period shown on the form.
-        sqlcmd.CommandText = " SELECT I.ASSET_CODE " & _
-                            " FROM ASSET_ITEM I  " & _
-                            " LEFT JOIN ASSET_DEPRE_INFO AD ON I.ASSET_CODE = AD.ASSET_CODE  " & _
-                            " WHERE  " & _
-                            " (  " & _
-                            "	AD.DEPRE_DATE IS NOT NULL  " & _
-                            "	AND  " & _
-                            "	MONTH(AD.DEPRE_DATE) = CONVERT(INT, @P_MONTH)  " & _
-                            "	AND  " & _
-                            "	YEAR(AD.DEPRE_DATE) = CONVERT(INT, @P_YEAR)	  )  " & _
-                            "AND I.ASSET_TYPE <> '1'  " & _
-                            "AND I.STATUS = '0' "
-        ' This runs before confirmation so the prompt can show the count. If _month_no is empty,
-        ' CInt throws here, ahead of the empty check further down.
-        sqlcmd.Parameters.AddWithValue("@P_MONTH", CInt(_month_no))
-        sqlcmd.Parameters.AddWithValue("@P_YEAR", CInt(_year_no))
+            ' These are the assets whose depreciation date falls in the period shown on the form.
+            sqlcmd.CommandText = " SELECT I.ASSET_CODE " & _
+                                " FROM ASSET_ITEM I  " & _
+                                " LEFT JOIN ASSET_DEPRE_INFO AD ON I.ASSET_CODE = AD.ASSET_CODE  " & _
+                                " WHERE  " & _
+                                " (  " & _
+                                "	AD.DEPRE_DATE IS NOT NULL  " & _
+                                "	AND  " & _
+                                "	MONTH(AD.DEPRE_DATE) = CONVERT(INT, @P_MONTH)  " & _
+                                "	AND  " & _
+                                "	YEAR(AD.DEPRE_DATE) = CONVERT(INT, @P_YEAR)	  )  " & _
+                                "AND I.ASSET_TYPE <> '1'  " & _
+                                "AND I.STATUS = '0' "
+            ' This runs before confirmation so the prompt can show the count. An empty _month_no has
+            ' already returned above.
+            sqlcmd.Parameters.AddWithValue("@P_MONTH", CInt(_month_no))
+            sqlcmd.Parameters.AddWithValue("@P_YEAR", CInt(_year_no))
 
-        Dim adapter As New SqlDataAdapter
-        adapter.SelectCommand = sqlcmd
+            Dim adapter As New SqlDataAdapter
+            adapter.SelectCommand = sqlcmd
 
-        DataTable1.Clear()
-        adapter.Fill(DataTable1)
-        sqlconn.Close()
+            DataTable1.Clear()
+            adapter.Fill(DataTable1)
+        Finally
+            sqlconn.Close()
+        End Try
 
 
         If g.sendYesNo("ต้องการยกเลิกการประมวลผลค่าเสื่อมราคางวดประจำเดือน " & g.getMonthName(_month_no, "THA") & " ปี " & _year_no & vbNewLine & _
