@@ -159,7 +159,7 @@ Public Class AM02
             cmd.commandText = " SELECT I.ASSET_CODE " & _
                     " FROM ASSET_ITEM I  " & _
                     " LEFT JOIN ASSET_DEPRE_INFO AD ON I.ASSET_CODE = AD.ASSET_CODE  " & _
-                    " WHERE  " & _
+                    " WHERE ( " & _
                     " ( " & _
                         " 	AD.DEPRE_DATE IS NULL " & _
                         " 	AND " & _
@@ -175,6 +175,7 @@ Public Class AM02
                         " 	AND " & _
                         " 	YEAR(AD.DEPRE_DATE) = CONVERT(INT, @P_YEAR)	 " & _
                         " ) " & _
+                    " ) " & _
                     " AND I.ASSET_TYPE <> '1' " & _
                     " AND I.STATUS = '0' "
 
@@ -183,8 +184,8 @@ Public Class AM02
             cmd.Parameters.AddWithValue("@P_BEGIN_MONTH", nextMonthNum)
             cmd.Parameters.AddWithValue("@P_BEGIN_YEAR", nextYearNum)
             dr = cmd.ExecuteReader()
-            ' no_process_flag is True only when a first row exists and its value is not "0". No
-            ' rows leads to the first-time path.
+            ' no_process_flag is True when a first row exists and its value is not "0", or when no
+            ' row exists but a period has already been processed. Otherwise the first-time path runs.
             If dr.Read Then
                 'check 0 record
                 If dr.Item(0).ToString = "0" Then
@@ -194,6 +195,7 @@ Public Class AM02
                 End If
             Else
                 lblStatus.Text = "ไม่พบรายการที่พร้อมประมวลผล"
+                no_process_flag = (monthInt <> 0)
             End If
             dr.Close()
 
@@ -242,7 +244,7 @@ Public Class AM02
             cmd.commandText = " SELECT I.ASSET_CODE " & _
                 " FROM ASSET_ITEM I  " & _
                 " LEFT JOIN ASSET_DEPRE_INFO AD ON I.ASSET_CODE = AD.ASSET_CODE  " & _
-                " WHERE  " & _
+                " WHERE ( " & _
                 " ( " & _
                     " 	AD.DEPRE_DATE IS NULL " & _
                     " 	AND " & _
@@ -258,6 +260,7 @@ Public Class AM02
                     " 	AND " & _
                     " 	YEAR(AD.DEPRE_DATE) = CONVERT(INT, @P_YEAR)	 " & _
                     " ) " & _
+                " ) " & _
                 " AND I.ASSET_TYPE <> '1' " & _
                 " AND I.STATUS = '0' "
 
@@ -356,8 +359,8 @@ Public Class AM02
                 ' After a first-time run the start period itself is recorded. Otherwise the period
                 ' after the last one, e.g. "12"/"2023" becomes "1"/"2024".
                 If firstTimeFlag Then
-                    next_month = _month_no
-                    next_year = _year_no
+                    next_month = CInt(_month_no).ToString
+                    next_year = CInt(_year_no).ToString
                 Else
                     next_month = (CInt(_month_no) + 1).ToString
                     next_year = _year_no
@@ -399,9 +402,6 @@ Public Class AM02
             End If
 
         Else
-            mysqlconn.Open()
-            Dim mysqltrans As MySqlTransaction = mysqlconn.BeginTransaction
-
             Dim mnp_month As String = ""
             Dim mnp_year As String = ""
             Dim pdate As String = ""
@@ -428,6 +428,8 @@ Public Class AM02
                 End If
             End If
 
+            mysqlconn.Open()
+            Dim mysqltrans As MySqlTransaction = mysqlconn.BeginTransaction
             Try
                 Dim cmd As MySqlCommand = mysqlconn.CreateCommand
                 cmd.transaction = mysqltrans
@@ -523,6 +525,9 @@ Public Class AM02
     End Sub
 
     Private Sub btnRollback_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRollback.Click
+        If String.IsNullOrEmpty(_month_no) OrElse String.IsNullOrEmpty(_year_no) Then
+            Exit Sub
+        End If
         sqlconn.Open()
 
         Dim cmd_select As SqlCommand
@@ -617,6 +622,8 @@ Public Class AM02
                     g.sendOK("ยกเลิกประมวลผลค่าเสื่อมเดือน " & _month_no & " ปี " & _year_no & " เสร็จสิ้น")
 
                     Me.Close()
+                Else
+                    Call loadTotalRecord()
                 End If
             End If
         Else
