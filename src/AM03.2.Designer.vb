@@ -464,7 +464,7 @@ Partial Class AM03
         Me.rdoScrapFlag.Name = "rdoScrapFlag"
         Me.rdoScrapFlag.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem("IN", "Include"), New DevExpress.XtraEditors.Controls.RadioGroupItem("EX", "Exclude")})
         Me.rdoScrapFlag.Size = New System.Drawing.Size(132, 45)
-        SuperToolTip6.Items.Add(ToolTipItem6)
+        SuperToolTip6.Items.Add(ToolTipItem12)
         Me.rdoScrapFlag.SuperTip = SuperToolTip6
         Me.rdoScrapFlag.TabIndex = 12
         '
