@@ -233,7 +233,7 @@ Partial Public Class AM03
             tbxLife.Text = Convert.ToInt32(tbxLife.Text).ToString
         End If
 
-        If tbxBuyDate.Text = "" Then
+        If tbxBuyDate.Text = "" OrElse Not g.checkDate(tbxBuyDate.Text) Then
             tbxExpireDate.Text = ""
         Else
             getExpDate()
@@ -452,7 +452,7 @@ Partial Public Class AM03
                     btnProcess.Enabled = False
                 End If
             Else
-                btnProcess.Enabled = True
+                btnProcess.Enabled = False
             End If
         End If
 
