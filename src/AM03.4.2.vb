@@ -55,12 +55,12 @@ Partial Public Class AM03
                         tbxScrapValue.Text = dr1.Item("SCRAP_VALUE").ToString
                         ' A code other than those listed leaves the radio group on its previous
                         ' selection.
-                        Select Case dr1.Item("DEPRE_TYPE")
+                        Select Case dr1.Item("DEPRE_TYPE").ToString
                             Case "SL" : rdoDepreType.SelectedIndex = 0
                             Case "DB" : rdoDepreType.SelectedIndex = 1
                             Case "SYD" : rdoDepreType.SelectedIndex = 2
                         End Select
-                        Select Case dr1.Item("SCRAP_FLAG")
+                        Select Case dr1.Item("SCRAP_FLAG").ToString
                             Case "IN" : rdoScrapFlag.SelectedIndex = 0
                             Case "EX" : rdoScrapFlag.SelectedIndex = 1
                         End Select
@@ -174,12 +174,12 @@ Partial Public Class AM03
                         tbxBuyPrice.Text = dr1.Item("BUY_PRICE").ToString
                         tbxCalcPrice.Text = dr1.Item("CAL_PRICE").ToString
                         tbxScrapValue.Text = dr1.Item("SCRAP_VALUE").ToString
-                        Select Case dr1.Item("DEPRE_TYPE")
+                        Select Case dr1.Item("DEPRE_TYPE").ToString
                             Case "SL" : rdoDepreType.SelectedIndex = 0
                             Case "DB" : rdoDepreType.SelectedIndex = 1
                             Case "SYD" : rdoDepreType.SelectedIndex = 2
                         End Select
-                        Select Case dr1.Item("SCRAP_FLAG")
+                        Select Case dr1.Item("SCRAP_FLAG").ToString
                             Case "IN" : rdoScrapFlag.SelectedIndex = 0
                             Case "EX" : rdoScrapFlag.SelectedIndex = 1
                         End Select
