@@ -66,7 +66,7 @@ Partial Public Class AM03
                         ' the item at SelectedIndex, so the radio items must keep this order and
                         ' carry these codes. A code that matches no case leaves the previous
                         ' selection in place.
-                        Select Case infoReader("DEPRE_TYPE")
+                        Select Case infoReader("DEPRE_TYPE").ToString()
                             Case "SL"
                                 rdoDepreType.SelectedIndex = 0
                             Case "DB"
@@ -77,7 +77,7 @@ Partial Public Class AM03
 
                         ' IN=0, EX=1. Save reads the code back from the item Value, so the order
                         ' must stay in step.
-                        Select Case infoReader("SCRAP_FLAG")
+                        Select Case infoReader("SCRAP_FLAG").ToString()
                             Case "IN"
                                 rdoScrapFlag.SelectedIndex = 0
                             Case "EX"
@@ -207,7 +207,7 @@ Partial Public Class AM03
                         tbxCalcPrice.Text = infoReader("CAL_PRICE").ToString()
                         tbxScrapValue.Text = infoReader("SCRAP_VALUE").ToString()
 
-                        Select Case infoReader("DEPRE_TYPE")
+                        Select Case infoReader("DEPRE_TYPE").ToString()
                             Case "SL"
                                 rdoDepreType.SelectedIndex = 0
                             Case "DB"
@@ -216,7 +216,7 @@ Partial Public Class AM03
                                 rdoDepreType.SelectedIndex = 2
                         End Select
 
-                        Select Case infoReader("SCRAP_FLAG")
+                        Select Case infoReader("SCRAP_FLAG").ToString()
                             Case "IN"
                                 rdoScrapFlag.SelectedIndex = 0
                             Case "EX"
@@ -583,8 +583,8 @@ Partial Public Class AM03
 
                 tbxAllDepre.Text = rowSelected(0).Item("ALL_DEPRE").ToString()
 
-                tbxBOYAMT.Text = rowSelected(0).Item("BOY_AMOUNT").ToString()
-                tbxEOYAMT.Text = rowSelected(0).Item("EOY_AMOUNT").ToString()
+                tbxBOYAMT.Text = If(depreHistTable.Columns.Contains("BOY_AMOUNT"), rowSelected(0).Item("BOY_AMOUNT").ToString(), "")
+                tbxEOYAMT.Text = If(depreHistTable.Columns.Contains("EOY_AMOUNT"), rowSelected(0).Item("EOY_AMOUNT").ToString(), "")
             Else
                 tbxJanDepre.Text = ""
                 tbxFebDepre.Text = ""
