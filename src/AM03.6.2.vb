@@ -377,6 +377,8 @@ Partial Public Class AM03
                     tbxEOYAMT.Text = beforeData
                     tbxEOYAMT.Focus()
                     Exit Sub
+                Else
+                    rowTarget(0)("EOY_AMOUNT") = CDec(tbxEOYAMT.Text.Trim)
                 End If
             End If
         Else
