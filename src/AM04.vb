@@ -218,7 +218,7 @@ Public Class AM04
                                                         " WHERE ((?P_ASSET_TYPE = 'ALL') OR (I.ASSET_TYPE = ?P_ASSET_TYPE)) " & _
                                                         " AND ((?P_ASSET_GROUP = 'ALL') OR (I.ASSET_GROUP = ?P_ASSET_GROUP))  " & _
                                                         " AND ((?P_ASSET_LOCATION = 'ALL') OR (I.ASSET_LOCATION = ?P_ASSET_LOCATION)) " & _
-                                                        " ORDER BY I.ASSET_CODE ASC"
+                                                        " AND I.STATUS IN ('0', '3', '4', '5', '6') ORDER BY I.ASSET_CODE ASC"
                     Case 1
                         mysda.SelectCommand.CommandText = "SELECT I.ASSET_CODE " & _
                                                         " ,DATE_FORMAT(I.BUY_DATE, '%d/%m/%Y') BUY_DATE " & _
@@ -230,7 +230,7 @@ Public Class AM04
                                                         " AND ((?P_ASSET_TYPE = 'ALL') OR (I.ASSET_TYPE = ?P_ASSET_TYPE)) " & _
                                                         " AND ((?P_ASSET_GROUP = 'ALL') OR (I.ASSET_GROUP = ?P_ASSET_GROUP))  " & _
                                                         " AND ((?P_ASSET_LOCATION = 'ALL') OR (I.ASSET_LOCATION = ?P_ASSET_LOCATION)) " & _
-                                                        " ORDER BY I.ASSET_CODE ASC"
+                                                        " AND I.STATUS IN ('0', '3', '4', '5', '6') ORDER BY I.ASSET_CODE ASC"
                         mysda.SelectCommand.Parameters.AddWithValue("?P_ASSET_CODE_FROM", tbxAssetCodeFrom.Text)
                         mysda.SelectCommand.Parameters.AddWithValue("?P_ASSET_CODE_TO", tbxAssetCodeTo.Text)
                     Case 2
@@ -243,7 +243,7 @@ Public Class AM04
                                                         " AND ((?P_ASSET_TYPE = 'ALL') OR (I.ASSET_TYPE = ?P_ASSET_TYPE)) " & _
                                                         " AND ((?P_ASSET_GROUP = 'ALL') OR (I.ASSET_GROUP = ?P_ASSET_GROUP))  " & _
                                                         " AND ((?P_ASSET_LOCATION = 'ALL') OR (I.ASSET_LOCATION = ?P_ASSET_LOCATION)) " & _
-                                                        " ORDER BY I.ASSET_CODE ASC"
+                                                        " AND I.STATUS IN ('0', '3', '4', '5', '6') ORDER BY I.ASSET_CODE ASC"
                         mysda.SelectCommand.Parameters.AddWithValue("@P_ASSET_CODE_FROM", tbxAssetCodeFrom.Text)
                     Case 3
                         mysda.SelectCommand.CommandText = "SELECT I.ASSET_CODE " & _
@@ -256,7 +256,7 @@ Public Class AM04
                                                         " AND ((?P_ASSET_TYPE = 'ALL') OR (I.ASSET_TYPE = ?P_ASSET_TYPE)) " & _
                                                         " AND ((?P_ASSET_GROUP = 'ALL') OR (I.ASSET_GROUP = ?P_ASSET_GROUP))  " & _
                                                         " AND ((?P_ASSET_LOCATION = 'ALL') OR (I.ASSET_LOCATION = ?P_ASSET_LOCATION)) " & _
-                                                        " ORDER BY I.ASSET_CODE ASC"
+                                                        " AND I.STATUS IN ('0', '3', '4', '5', '6') ORDER BY I.ASSET_CODE ASC"
                         mysda.SelectCommand.Parameters.AddWithValue("?P_BUY_DATE_FROM", IIf(tbxBuyDateFrom.Text <> "", g.dateConvert(tbxBuyDateFrom.Text), tbxBuyDateFrom.Text))
                         mysda.SelectCommand.Parameters.AddWithValue("?P_BUY_DATE_TO", IIf(tbxBuyDateTo.Text <> "", g.dateConvert(tbxBuyDateTo.Text), tbxBuyDateTo.Text))
                 End Select

@@ -26,9 +26,11 @@ Public Class LabelTests
     <Fact>
     Public Sub ViewWithACodeRangeListsExactlyThoseAssets()
         Dim f = OpenAM04()
+        ' a sold asset gets no label
+        Execute("UPDATE ASSET_ITEM SET STATUS = '2' WHERE ASSET_CODE = '20001-00004'")
         f.cmbOption.SelectedIndex = 1
         f.tbxAssetCodeFrom.Text = "20001-00002"
-        f.tbxAssetCodeTo.Text = "20001-00003"
+        f.tbxAssetCodeTo.Text = "20001-00004"
         f.btnView.PerformClick()
         Pump()
         Assert.Equal({"20001-00002", "20001-00003"}, Listed(f))
