@@ -273,6 +273,8 @@ Public Class AM05
             lblUserID.Text = "-"
             lblUserName.Text = "-"
         Else
+            lblUserID.Text = "-"
+            lblUserName.Text = "-"
             If userTable.Rows.Count > 0 Then
                 Dim dr() As DataRow
                 dr = userTable.Select("USER_ID = '" & respUserId & "'", "")
@@ -564,7 +566,7 @@ Public Class AM05
                 ' and form are left as they are.
                 loadtable()
                 Dim iFind As Integer = FindGridRow(assetGridCtl, assetGridView, "ASSET_CODE", findItem)
-                If iFind <> -999999 Then
+                If iFind <> DevExpress.XtraGrid.GridControl.InvalidRowHandle Then
                     assetGridView.FocusedRowHandle = iFind
                 End If
                 tbxAssetCode.Focus()
