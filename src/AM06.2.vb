@@ -148,11 +148,11 @@ Public Class AM06
             MsgBox("กรุณาระบุราคาที่ใช้คิดค่าเสื่อมราคา [Calc. Price]")
             Result = False
         End If
-        If Row("QTY") = 0 Then
+        If Val(Row("QTY").ToString()) = 0 Then
             MsgBox("กรุณาระบุจำนวนทรัพย์สิน [Qty]")
             Result = False
         End If
-        If Row("LIFE") = 0 Then
+        If Val(Row("LIFE").ToString()) = 0 Then
             MsgBox("กรุณาระบุอายุของทรัพย์สิน [Life]")
             Result = False
         End If
@@ -438,7 +438,7 @@ Public Class AM06
     ''' </summary>
     Private Sub GridView1_CellValueChanging(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles GridView1.CellValueChanging
         Dim BuyDate As String = GridView1.GetRowCellValue(e.RowHandle, "BUY_DATE").ToString()
-        Dim Life As Integer = CInt(GridView1.GetRowCellValue(e.RowHandle, "LIFE"))
+        Dim Life As Integer = CInt(Val(GridView1.GetRowCellValue(e.RowHandle, "LIFE").ToString()))
         Dim DepreType As String = GridView1.GetRowCellValue(e.RowHandle, "DEPRE_TYPE").ToString()
         ' EXPIRE_DATE and DEPRE_RATE are not editable in the grid, so they change only here and at
         ' import. Changing BUY_DATE or LIFE clears both when the other input is missing or zero.
@@ -478,7 +478,9 @@ Public Class AM06
         For i = 0 To assetTable.Rows.Count - 1
             ' And does not short-circuit, so every row is checked and shows its own messages even
             ' after an earlier row fails. The focus ends on the last failing row.
-            Result = Me.ValidateRow(assetTable.Rows(i), i) And Result
+            If assetTable.Rows(i).RowState <> DataRowState.Deleted Then
+                Result = Me.ValidateRow(assetTable.Rows(i), i) And Result
+            End If
         Next
 
         If Result Then
