@@ -155,12 +155,12 @@ Public Class AM06
             retBool = False
         End If
 
-        If Row("QTY") = 0 Then
+        If Val(Row("QTY").ToString) = 0 Then
             MsgBox("กรุณาระบุจำนวนทรัพย์สิน [Qty]")
             retBool = False
         End If
 
-        If Row("LIFE") = 0 Then
+        If Val(Row("LIFE").ToString) = 0 Then
             MsgBox("กรุณาระบุอายุของทรัพย์สิน [Life]")
             retBool = False
         End If
@@ -520,7 +520,7 @@ Public Class AM06
 
         ' Validate Row
         For TableIndex As Integer = 0 To (assetTable.Rows.Count - 1)
-            If Not ValidateRow(assetTable.Rows(TableIndex), TableIndex) Then
+            If assetTable.Rows(TableIndex).RowState <> DataRowState.Deleted AndAlso Not ValidateRow(assetTable.Rows(TableIndex), TableIndex) Then
                 isValid = False
             End If
         Next
@@ -560,7 +560,7 @@ Public Class AM06
     Private Sub GridView1_CellValueChanging(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridView1.CellValueChanging
 
         Dim BuyDate As String = GridView1.GetRowCellValue(e.RowHandle, "BUY_DATE").ToString
-        Dim Life As Integer = GridView1.GetRowCellValue(e.RowHandle, "LIFE")
+        Dim Life As Integer = CInt(Val(GridView1.GetRowCellValue(e.RowHandle, "LIFE").ToString))
         Dim DepreType As String = GridView1.GetRowCellValue(e.RowHandle, "DEPRE_TYPE").ToString
 
         If e.Column Is GridView1.Columns("BUY_DATE") Then
