@@ -38,6 +38,7 @@ Public Class AST01_OFFLINE
 				Exit Sub
 			End If
 
+			btnSave.Enabled = False
 			DataTable1.Clear()
 			DataTable1.ReadXml(TbeBrowse.Text)
 
