@@ -30,7 +30,7 @@ Public Class AST02
             ' Stored-procedure tables, found by "proc" anywhere in the name, ignoring case, get
             ' the database name and dbo schema put before their location, so the call runs in the
             ' database from the settings.
-            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 Then
+            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 AndAlso Not myTable.Location.StartsWith(myConnectionInfo.DatabaseName & ".dbo.", StringComparison.OrdinalIgnoreCase) Then
                 myTable.Location = myConnectionInfo.DatabaseName & ".dbo." & myTable.Location
             End If
             ' Server and database are set on the table's own logon info again after
@@ -106,6 +106,10 @@ Public Class AST02
 
     Private Sub AST02_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         main.mnuAST02.Enabled = True
+        If ActiveReport IsNot Nothing Then
+            ActiveReport.Close()
+            ActiveReport.Dispose()
+        End If
     End Sub
 
     Private Sub AST02_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -132,6 +132,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub SetDataSource(ByVal dataSource As Object)
             Data = dataSource
         End Sub
+
+        ''' <summary>Lets go of the data it was given.</summary>
+        Public Sub Close()
+            Data = Nothing
+        End Sub
     End Class
 
     Public Class ReportClass
