@@ -22,7 +22,7 @@ Public Class AST04
             ' http://msdn2.microsoft.com/en-us/library/ms224581.aspx
             ' ... and ...
             ' http://msdn2.microsoft.com/en-us/library/ms151036.aspx
-            If (myTable.Name.IndexOf("proc", System.StringComparison.OrdinalIgnoreCase) > -1) Then
+            If (myTable.Name.IndexOf("proc", System.StringComparison.OrdinalIgnoreCase) > -1) AndAlso Not myTable.Location.StartsWith(myConnectionInfo.DatabaseName & ".dbo.", System.StringComparison.OrdinalIgnoreCase) Then
                 myTable.Location = myConnectionInfo.DatabaseName & ".dbo." & myTable.Location
             End If
             myTable.LogOnInfo.ConnectionInfo.ServerName = myConnectionInfo.ServerName
@@ -72,6 +72,10 @@ Public Class AST04
 
     Private Sub AST04_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         main.mnuAST04.Enabled = True
+        If ActiveReport IsNot Nothing Then
+            ActiveReport.Close()
+            ActiveReport.Dispose()
+        End If
 
 
     End Sub
@@ -163,6 +167,7 @@ Public Class AST04
     End Sub
 
     Private Sub BtnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClear.Click
+        lkupType.Text = ""
         lkupLocation.Text = ""
         TbxStockDate.Text = ""
         ClearReport()
