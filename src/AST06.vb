@@ -15,8 +15,9 @@ Public Class AST06
             myTableLogonInfo.ConnectionInfo = myConnectionInfo
             myTable.ApplyLogOnInfo(myTableLogonInfo)
             ' for SQL Server Stored Procedure located in different db 
-            If myTable.Name.IndexOf("proc", System.StringComparison.OrdinalIgnoreCase) > -1 Then
-                ' Tables whose name contains "proc" in any case get the database prefixed; with
+            If myTable.Name.IndexOf("proc", System.StringComparison.OrdinalIgnoreCase) > -1 _
+               AndAlso Not myTable.Location.StartsWith(myConnectionInfo.DatabaseName & ".dbo.", System.StringComparison.OrdinalIgnoreCase) Then
+                ' Tables whose name contains "proc" in any case get the database prefixed once; with
                 ' DatabaseName "ASSETDB", Location "sp_loss" becomes "ASSETDB.dbo.sp_loss".
                 myTable.Location = myConnectionInfo.DatabaseName & ".dbo." & myTable.Location
             End If
@@ -59,6 +60,10 @@ Public Class AST06
     Private Sub AST06_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Lets mnuAST06 on main be used again once this form closes.
         main.mnuAST06.Enabled = True
+        If ActiveReport IsNot Nothing Then
+            ActiveReport.Close()
+            ActiveReport.Dispose()
+        End If
     End Sub
     Private Sub AST06_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A MySQL login's string would make SqlClient throw here; the SQL Server calls then show their message.
