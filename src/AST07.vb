@@ -32,7 +32,7 @@ Public Class AST07
             'an alias, the report engine cannot determine what the database name is 
             'just from the location. Therefore, we need to set the
             'Table.LogOnInfo(s) to contain the database name.
-            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 Then
+            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 AndAlso Not myTable.Location.StartsWith(myConnectionInfo.DatabaseName & ".dbo.", StringComparison.OrdinalIgnoreCase) Then
                 ' Stored-procedure tables get a fully qualified location, so a location "X" in
                 ' database "DB" becomes "DB.dbo.X". The test is a case-insensitive "proc" anywhere
                 ' in the table name.
@@ -96,6 +96,10 @@ Public Class AST07
     Private Sub AST07_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' ทำให้สามารถเรียกใช้  Form  ได้อีก
         main.mnuAST07.Enabled = True
+        If ActiveReport IsNot Nothing Then
+            ActiveReport.Close()
+            ActiveReport.Dispose()
+        End If
     End Sub
     Private Sub AST07_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
