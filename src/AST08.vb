@@ -19,7 +19,7 @@ Public Class AST08
             myTable.ApplyLogOnInfo(myTableLogonInfo)
             ' Table names containing "proc" get the configured database and dbo schema prefixed to
             ' their location, so the procedure runs in the configured database.
-            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 Then
+            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 AndAlso Not myTable.Location.StartsWith(myConnectionInfo.DatabaseName + ".dbo.", StringComparison.OrdinalIgnoreCase) Then
                 myTable.Location = myConnectionInfo.DatabaseName + ".dbo." + myTable.Location
             End If
             ' Server and database are set again on the table's own logon info after
@@ -69,6 +69,10 @@ Public Class AST08
     Private Sub AST08_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Turns the menu item back on so the form can be opened again.
         main.mnuAST08.Enabled = True
+        If ActiveReport IsNot Nothing Then
+            ActiveReport.Close()
+            ActiveReport.Dispose()
+        End If
     End Sub
 
     Private Sub AST08_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
