@@ -21,12 +21,18 @@ Public Class MD01
         If My.Settings.selectedServer = "SQL Server" Then
             ' The connection is opened for this fill only and closed right after.
             sqlconn.Open()
-            g.fillDataTableForSQL(sqlconn, typeSQL, typeTable)
-            sqlconn.Close()
+            Try
+                g.fillDataTableForSQL(sqlconn, typeSQL, typeTable)
+            Finally
+                sqlconn.Close()
+            End Try
         Else
             mysqlconn.Open()
-            g.fillDataTableForMySQL(mysqlconn, typeSQL, typeTable)
-            mysqlconn.Close()
+            Try
+                g.fillDataTableForMySQL(mysqlconn, typeSQL, typeTable)
+            Finally
+                mysqlconn.Close()
+            End Try
         End If
     End Sub
 
@@ -267,10 +273,10 @@ Public Class MD01
             Dim rowIndex As Integer
             rowIndex = g.findGridItem(GridView1, "TYPE_ID", tbxTypeID.Text)
             If rowIndex > -1 Then
-                Call getTypeInfo()
                 ' Moving the focused row raises FocusedRowChanged, which fills the fields from
                 ' that row.
                 GridView1.FocusedRowHandle = rowIndex
+                Call getTypeInfo()
             Else
                 Dim tmp As String
                 tmp = tbxTypeID.Text
