@@ -45,16 +45,22 @@ Public Class MD02
 
         If My.Settings.selectedServer = "SQL Server" Then
             sqlconn.Open()
-            groupTable.Clear()
-            g.fillDataTableForSQL(sqlconn, typeSQL, typeTable)
-            g.fillLookupFromDT(typeTable, lkupType, "", "", "TYPE_ID", "TYPE_NAME_ENG", "TYPE_ID", "TYPE_ID")
-            sqlconn.Close()
+            Try
+                groupTable.Clear()
+                g.fillDataTableForSQL(sqlconn, typeSQL, typeTable)
+                g.fillLookupFromDT(typeTable, lkupType, "", "", "TYPE_ID", "TYPE_NAME_ENG", "TYPE_ID", "TYPE_ID")
+            Finally
+                sqlconn.Close()
+            End Try
         Else
             mysqlconn.Open()
-            groupTable.Clear()
-            g.fillDataTableForMySQL(mysqlconn, typeSQL, typeTable)
-            g.fillLookupFromDT(typeTable, lkupType, "", "", "TYPE_ID", "TYPE_NAME_ENG", "TYPE_ID", "TYPE_ID")
-            mysqlconn.Close()
+            Try
+                groupTable.Clear()
+                g.fillDataTableForMySQL(mysqlconn, typeSQL, typeTable)
+                g.fillLookupFromDT(typeTable, lkupType, "", "", "TYPE_ID", "TYPE_NAME_ENG", "TYPE_ID", "TYPE_ID")
+            Finally
+                mysqlconn.Close()
+            End Try
         End If
 
     End Sub
@@ -286,6 +292,7 @@ Public Class MD02
                     trans.Commit()
 
                     message = cmd.Parameters("@O_RESULT").Value.ToString.Trim
+                    result = True
 
                 Catch ex As Exception
                     result = False
@@ -315,6 +322,7 @@ Public Class MD02
 
                     message = cmd.Parameters("?O_RESULT").Value.ToString.Trim
                     trans.Commit()
+                    result = True
 
                 Catch ex As Exception
                     result = False
@@ -327,10 +335,21 @@ Public Class MD02
             End If
 
             ' For delete, only the code "0" counts as success. Any other returned value is shown
-            ' as an error exactly as received.
-            If message = "0" Then
-                result = True
-            Else
+            ' as an error, with known MySQL codes shown as Thai text.
+            Dim code As String = message
+
+            If result And My.Settings.selectedServer.ToUpper = "MYSQL" Then
+                Select Case message
+                    Case "0"
+                        message = "ลบข้อมูลกลุ่มทรัพย์สินเรียบร้อย"
+                    Case "-1"
+                        message = "ไม่พบข้อมูลกลุ่มทรัพย์สินนี้ในระบบ"
+                    Case "-2"
+                        message = "ไม่สามารถลบข้อมูลกลุ่มทรัพย์สินได้เนื่องจากมีทรัพย์สินอย่างน้อย 1 รายการยังคงอยู่ในกลุ่มทรัพย์สินดังกล่าว"
+                End Select
+            End If
+
+            If result And code <> "0" Then
                 g.sendError(message)
                 result = False
             End If
@@ -338,17 +357,6 @@ Public Class MD02
             If result Then
 
                 Dim selectedID As String = lkupType.Text
-
-                If My.Settings.selectedServer.ToUpper = "MYSQL" Then
-                    Select Case message
-                        Case "0"
-                            message = "ลบข้อมูลกลุ่มทรัพย์สินเรียบร้อย"
-                        Case "-1"
-                            message = "ไม่พบข้อมูลกลุ่มทรัพย์สินนี้ในระบบ"
-                        Case "-2"
-                            message = "ไม่สามารถลบข้อมูลกลุ่มทรัพย์สินได้เนื่องจากมีทรัพย์สินอย่างน้อย 1 รายการยังคงอยู่ในกลุ่มทรัพย์สินดังกล่าว"
-                    End Select
-                End If
 
                 g.sendOK(message)
                 clearForm()
@@ -388,12 +396,18 @@ Public Class MD02
 
             If My.Settings.selectedServer = "SQL Server" Then
                 sqlconn.Open()
-                g.fillDataTableForSQL(sqlconn, sql, groupTable)
-                sqlconn.Close()
+                Try
+                    g.fillDataTableForSQL(sqlconn, sql, groupTable)
+                Finally
+                    sqlconn.Close()
+                End Try
             Else
                 mysqlconn.Open()
-                g.fillDataTableForMySQL(mysqlconn, sql, groupTable)
-                mysqlconn.Close()
+                Try
+                    g.fillDataTableForMySQL(mysqlconn, sql, groupTable)
+                Finally
+                    mysqlconn.Close()
+                End Try
             End If
 
         End If
