@@ -335,6 +335,7 @@ Public Class MD03
 
                     ' Result
                     result = sqlCmd.Parameters("@O_RESULT").Value.ToString.Trim
+                    sqlResult = True
 
 
                 Catch ex As Exception
@@ -378,6 +379,7 @@ Public Class MD03
 
                     ' commit database
                     mysqlTrans.Commit()
+                    sqlResult = True
 
                 Catch ex As Exception
                     ' Set Result
@@ -391,11 +393,19 @@ Public Class MD03
             End If
 
             ' Checking Result
-            If result = "0" Then
+            If sqlResult AndAlso result = "0" Then
                 ' Only "0" counts as deleted. Any other code, for example "-1" or "-2", is passed
-                ' to sendError as the raw string.
+                ' to sendError, translated first when the setting reads MYSQL.
                 sqlResult = True
-            Else
+            ElseIf sqlResult Then
+                If My.Settings.selectedServer.ToUpper = "MYSQL" Then
+                    Select Case result
+                        Case "-1"
+                            result = "ไม่พบข้อมูลสถานที่เก็บทรัพย์สินนี้ในระบบ"
+                        Case "-2"
+                            result = "ไม่สามารถลบข้อมูลสถานที่เก็บทรัพย์สินได้เนื่องจากมีทรัพย์สินอย่างน้อย 1 รายการยังคงอยู่ในสถานที่เก็บทรัพย์สินนั้น"
+                    End Select
+                End If
                 g.sendError(result)
                 sqlResult = False
             End If
