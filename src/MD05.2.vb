@@ -11,7 +11,7 @@ Public Class MD05
     Dim mysqlconn As New MySqlConnection
     Dim g As New generalClass
     Dim d As New dbClass
-    Dim userMySQL As String = "SELECT S.USER_ID, S.PASSWORD, S.LEVEL, S.EMAIL,  S.LOGIN_FLAG, S.CANCEL_FLAG, DATE_FORMAT(S.LAST_LOGIN, '%d/%m/%Y') + ' , ' + DATE_FORMAT(S.LAST_LOGIN, '%H:%i') LAST_LOGIN,  S.ASSET_USER_ID, " & _
+    Dim userMySQL As String = "SELECT S.USER_ID, S.PASSWORD, S.LEVEL, S.EMAIL,  S.LOGIN_FLAG, S.CANCEL_FLAG, CONCAT(DATE_FORMAT(S.LAST_LOGIN, '%d/%m/%Y'), ' , ', DATE_FORMAT(S.LAST_LOGIN, '%H:%i')) LAST_LOGIN,  S.ASSET_USER_ID, " & _
                           "CONCAT_WS(' ',U.USER_FIRSTNAME ,U.USER_LASTNAME) FULLNAME " & _
                           " FROM ASSET_SYSTEM_USER S LEFT JOIN ASSET_USER U ON S.ASSET_USER_ID = U.USER_ID " & _
                           " ORDER BY S.USER_ID ASC"
