@@ -83,8 +83,8 @@ Public Class MD05
         i = g.findGridItem(GridView1, "USER_ID", tbxUserID.Text)
 
         If i > -1 Then
-            getUserInfo()
             GridView1.FocusedRowHandle = i
+            getUserInfo()
         Else
             ' clearForm blanks the ID box, so the typed ID is kept here and put back. This leaves
             ' a new-user form with only the ID filled.
@@ -472,6 +472,8 @@ Public Class MD05
         tbxPassword.Text = ""
         tbxPassConfirm.Text = ""
         tbxEmail.Text = ""
+        lkupUser.EditValue = Nothing
+        lkupLevel.EditValue = Nothing
         lkupUser.Enabled = True
         ' Runs last so that with a blank ID the form enters new-user mode.
         setPasswordBoxEnable()
