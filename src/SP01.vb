@@ -46,8 +46,8 @@ Public Class SP01
         If checkData() = False Then Exit Sub
         Dim updOK As Boolean = False
         If My.Settings.selectedServer = "SQL Server" Then
-            sqlconn.Open()
             Try
+                sqlconn.Open()
                 Dim sqlcomm As SqlCommand = sqlconn.CreateCommand
                 sqlcomm.CommandText = "UPDATE ASSET_SYSTEM_USER SET PASSWORD = @P_PASSWORD WHERE USER_ID = @P_USER_ID AND ASSET_USER_ID = @P_ASSET_USER_ID "
                 sqlcomm.Parameters.AddWithValue("@P_PASSWORD", tbxPassword.Text.Trim)
