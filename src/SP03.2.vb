@@ -32,8 +32,8 @@ Public Class SP03
         End If
 
         If My.Settings.selectedServer.Trim = "SQL Server" Then
-            _sqlconn.Open()
             Try
+                _sqlconn.Open()
                 Dim _sqlcomm As SqlClient.SqlCommand = _sqlconn.CreateCommand
                 _sqlcomm.CommandText = "SELECT USER_ID, LOGIN_FLAG FROM ASSET_SYSTEM_USER WHERE USER_ID = @USER_ID "
                 _sqlcomm.Parameters.AddWithValue("@USER_ID", tbxUserID.Text)
@@ -55,12 +55,13 @@ Public Class SP03
                 End If
                 _reader.Close()
             Catch ex As Exception
+                canReset = False
                 g.sendError(ex.Message)
             End Try
             _sqlconn.Close()
         Else
-            _mysqlconn.Open()
             Try
+                _mysqlconn.Open()
                 Dim _mysqlcomm As MySqlCommand = _mysqlconn.CreateCommand
                 _mysqlcomm.CommandText = "SELECT USER_ID, LOGIN_FLAG FROM ASSET_SYSTEM_USER WHERE USER_ID = @USER_ID "
                 _mysqlcomm.Parameters.AddWithValue("@USER_ID", tbxUserID.Text)
@@ -80,6 +81,7 @@ Public Class SP03
                 End If
                 _reader.Close()
             Catch ex As Exception
+                canReset = False
                 g.sendError(ex.Message)
             End Try
             _mysqlconn.Close()
@@ -93,9 +95,9 @@ Public Class SP03
         ' The update runs only for a non-empty ID that the last Leave check confirmed as flagged.
         If tbxUserID.Text <> "" And canReset = True Then
             If My.Settings.selectedServer.Trim = "SQL Server" Then
-                _sqlconn.Open()
 
                 Try
+                    _sqlconn.Open()
                     Dim _sqlcomm As SqlClient.SqlCommand = _sqlconn.CreateCommand
                     ' Setting NULL makes the Leave check report this user as not stuck afterwards.
                     _sqlcomm.CommandText = "UPDATE ASSET_SYSTEM_USER SET LOGIN_FLAG = NULL WHERE USER_ID = @USER_ID "
@@ -109,9 +111,9 @@ Public Class SP03
 
                 _sqlconn.Close()
             Else
-                _mysqlconn.Open()
 
                 Try
+                    _mysqlconn.Open()
                     Dim _mysqlcomm As MySqlCommand = _mysqlconn.CreateCommand
                     _mysqlcomm.CommandText = "UPDATE ASSET_SYSTEM_USER SET LOGIN_FLAG = NULL WHERE USER_ID = @USER_ID "
                     _mysqlcomm.Parameters.AddWithValue("@USER_ID", tbxUserID.Text)
