@@ -149,18 +149,21 @@ Partial Public Class TRANSFER
 
         'Ini Database B
         sqlconn2.Open()
-        Call loadData(sqlconn2)
+        Try
+            Call loadData(sqlconn2)
 
-        ' Details are loaded only when exactly one grid row is selected. The selection is then
-        ' cleared below, so the next Load needs a fresh pick.
-        If GridView1.SelectedRowsCount = 1 Then
-            Call getDataInfo()
-        End If
-        ' The connection to the legacy database stays open through getDataInfo and is closed only
-        ' after it.
-        sqlconn2.Close()
+            ' Details are loaded only when exactly one grid row is selected. The selection is then
+            ' cleared below, so the next Load needs a fresh pick.
+            If GridView1.SelectedRowsCount = 1 Then
+                Call getDataInfo()
+            End If
+        Finally
+            ' The connection to the legacy database stays open through getDataInfo and is closed only
+            ' after it.
+            sqlconn2.Close()
 
-        main.Cursor = Cursors.Arrow
+            main.Cursor = Cursors.Arrow
+        End Try
 
         GridView1.ClearSelection()
 
@@ -420,7 +423,7 @@ Partial Public Class TRANSFER
                 ' "All" shows every group. Any other type narrows the groups to that TYPE_ID.
                 g.fillLookupFromDT(groupTable, lkupGroup, "", "GROUP_ID ASC", "GROUP_ID", "GROUP_NAME_ENG", "GROUP_ID", "GROUP_ID")
             Else
-                g.fillLookupFromDT(groupTable, lkupGroup, "TYPE_ID = " & lkupType.Text, "GROUP_ID ASC", "GROUP_ID", "GROUP_NAME_ENG", "GROUP_ID", "GROUP_ID")
+                g.fillLookupFromDT(groupTable, lkupGroup, "TYPE_ID = " & Convert.ToString(lkupType.EditValue), "GROUP_ID ASC", "GROUP_ID", "GROUP_NAME_ENG", "GROUP_ID", "GROUP_ID")
             End If
         End If
     End Sub
