@@ -32,34 +32,33 @@ Partial Public Class TRANSFER
                 firstYear = rows(0)("YEAR").ToString.Trim
                 secondYear = rows(1)("YEAR").ToString.Trim
 
-                ' Starts at FEB of the latest year and falls back to JAN of the previous year as
-                ' the twelfth slot. JAN of the latest year is never checked here.
+                ' Scans the latest year from JAN to DEC for its first positive charge.
                 For lastCount = 0 To 11
                     Select Case lastCount
                         Case 0
-                            lastDepre = rows(0)("FEB_DEPRE").ToString
+                            lastDepre = rows(0)("JAN_DEPRE").ToString
                         Case 1
-                            lastDepre = rows(0)("MAR_DEPRE").ToString
+                            lastDepre = rows(0)("FEB_DEPRE").ToString
                         Case 2
-                            lastDepre = rows(0)("APR_DEPRE").ToString
+                            lastDepre = rows(0)("MAR_DEPRE").ToString
                         Case 3
-                            lastDepre = rows(0)("MAY_DEPRE").ToString
+                            lastDepre = rows(0)("APR_DEPRE").ToString
                         Case 4
-                            lastDepre = rows(0)("JUN_DEPRE").ToString
+                            lastDepre = rows(0)("MAY_DEPRE").ToString
                         Case 5
-                            lastDepre = rows(0)("JUL_DEPRE").ToString
+                            lastDepre = rows(0)("JUN_DEPRE").ToString
                         Case 6
-                            lastDepre = rows(0)("AUG_DEPRE").ToString
+                            lastDepre = rows(0)("JUL_DEPRE").ToString
                         Case 7
-                            lastDepre = rows(0)("SEP_DEPRE").ToString
+                            lastDepre = rows(0)("AUG_DEPRE").ToString
                         Case 8
-                            lastDepre = rows(0)("OCT_DEPRE").ToString
+                            lastDepre = rows(0)("SEP_DEPRE").ToString
                         Case 9
-                            lastDepre = rows(0)("NOV_DEPRE").ToString
+                            lastDepre = rows(0)("OCT_DEPRE").ToString
                         Case 10
-                            lastDepre = rows(0)("DEC_DEPRE").ToString
+                            lastDepre = rows(0)("NOV_DEPRE").ToString
                         Case 11
-                            lastDepre = rows(1)("JAN_DEPRE").ToString
+                            lastDepre = rows(0)("DEC_DEPRE").ToString
                     End Select
 
                     ' Only the first positive amount counts. Blank or zero months are skipped, and
@@ -251,7 +250,7 @@ Partial Public Class TRANSFER
             g.sendError("กรุณาเลือกประเภทของทรัพย์สิน [Asset Type]")
             lkupType.Focus()
             Return False
-        ElseIf lkupGroup.EditValue = "" Or lkupGroup.Text = "" Or lkupGroup.EditValue = "All" Or lkupGroup.Text = "" Then
+        ElseIf lkupGroup.EditValue = "" Or lkupGroup.Text = "" Or lkupGroup.EditValue = "All" Or lkupGroup.Text = "All" Then
             g.sendError("กรุณาเลือกกลุ่มของทรัพย์สิน [Asset Group]")
             lkupGroup.Focus()
             Return False
@@ -434,10 +433,12 @@ Partial Public Class TRANSFER
                         ' An asset already present is skipped and leaves transferComplete as it
                         ' was, so it is not counted. If every asset is already present, the flag
                         ' stays False and the run rolls back.
+                        Dim assetInserted As Boolean = False
                         If Not checkExistForOldAsset2(sqlconn, transac, assetNo) Then
                             Try
                                 saveDataForSQLAuto(sqlconn, transac, row, groupID, busiType, locationCode)
                                 transferComplete = True
+                                assetInserted = True
                             Catch ex As Exception
                                 transferComplete = False
                                 g.sendError(ex.Message)
@@ -447,7 +448,7 @@ Partial Public Class TRANSFER
                             End Try
                         End If
 
-                        If transferComplete = True Then
+                        If transferComplete = True AndAlso assetInserted Then
                             countComplete = countComplete + 1
                             ProgressBarControl1.Increment(1)
                             ProgressBarControl1.Update()
@@ -480,8 +481,8 @@ Partial Public Class TRANSFER
                         Next
                     End If
 
-                    ' The delete runs in the same transaction. If it fails, the error is shown but
-                    ' the commit still goes ahead.
+                    ' The delete runs in the same transaction. If it fails, the error is shown and
+                    ' the run rolls back.
                     If transferComplete = True Then
                         Try
                             sqlcmd = sqlconn.CreateCommand
@@ -489,9 +490,12 @@ Partial Public Class TRANSFER
                             sqlcmd.Transaction = transac
                             sqlcmd.ExecuteNonQuery()
                         Catch ex As Exception
+                            transferComplete = False
                             g.sendError(ex.Message)
                         End Try
+                    End If
 
+                    If transferComplete = True Then
                         transac.Commit()
                         g.sendOK("การนำเข้าเสร็จสิ้น ทั้งหมด " + countComplete.ToString + " รายการ")
                         lblProgress.Text = "การนำเข้าเสร็จสิ้น"
