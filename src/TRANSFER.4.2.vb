@@ -117,37 +117,36 @@ Partial Public Class TRANSFER
                 For j = 0 To 11
                     Select Case j
                         Case 0
-                            monthAmount = selectRows(0).Item("FEB_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("JAN_DEPRE").ToString
                         Case 1
-                            monthAmount = selectRows(0).Item("MAR_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("FEB_DEPRE").ToString
                         Case 2
-                            monthAmount = selectRows(0).Item("APR_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("MAR_DEPRE").ToString
                         Case 3
-                            monthAmount = selectRows(0).Item("MAY_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("APR_DEPRE").ToString
                         Case 4
-                            monthAmount = selectRows(0).Item("JUN_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("MAY_DEPRE").ToString
                         Case 5
-                            monthAmount = selectRows(0).Item("JUL_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("JUN_DEPRE").ToString
                         Case 6
-                            monthAmount = selectRows(0).Item("AUG_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("JUL_DEPRE").ToString
                         Case 7
-                            monthAmount = selectRows(0).Item("SEP_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("AUG_DEPRE").ToString
                         Case 8
-                            monthAmount = selectRows(0).Item("OCT_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("SEP_DEPRE").ToString
                         Case 9
-                            monthAmount = selectRows(0).Item("NOV_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("OCT_DEPRE").ToString
                         Case 10
-                            monthAmount = selectRows(0).Item("DEC_DEPRE").ToString
+                            monthAmount = selectRows(0).Item("NOV_DEPRE").ToString
                         Case 11
-                            ' The twelfth step reads January of the earlier year row, not of the
-                            ' latest one.
-                            monthAmount = selectRows(1).Item("JAN_DEPRE").ToString
+                            ' The twelfth step reads December of the latest year row.
+                            monthAmount = selectRows(0).Item("DEC_DEPRE").ToString
                     End Select
 
-                    ' Or does not short-circuit, so CDec runs on every month. The loop stops at
-                    ' the first month with a non-blank amount, and that amount becomes the value
-                    ' compared below.
-                    If monthAmount.Trim <> "" Or CDec(monthAmount.Trim) > 0 Then
+                    ' AndAlso short-circuits, so CDec runs only on non-blank amounts. The loop
+                    ' stops at the first month with an amount above zero, and that amount becomes
+                    ' the value compared below.
+                    If monthAmount.Trim <> "" AndAlso CDec(monthAmount.Trim) > 0 Then
                         lastDepre = monthAmount.Trim
                         Exit For
                     End If
@@ -183,7 +182,7 @@ Partial Public Class TRANSFER
                             monthAmount2 = selectRows(1).Item("DEC_DEPRE").ToString
                     End Select
 
-                    If monthAmount2.Trim <> "" Or CDec(monthAmount2.Trim) > 0 Then
+                    If monthAmount2.Trim <> "" AndAlso CDec(monthAmount2.Trim) > 0 Then
                         thisDepre = monthAmount2.Trim
                         Exit For
                     End If
@@ -348,7 +347,7 @@ Partial Public Class TRANSFER
             g.sendError("กรุณาเลือกประเภทของทรัพย์สิน [Asset Type]")
             lkupType.Focus()
             Return False
-        ElseIf lkupGroup.EditValue = "" Or lkupGroup.Text = "" Or lkupGroup.EditValue = "All" Or lkupGroup.Text = "" Then  'check group
+        ElseIf lkupGroup.EditValue = "" Or lkupGroup.Text = "" Or lkupGroup.EditValue = "All" Or lkupGroup.Text = "All" Then  'check group
             g.sendError("กรุณาเลือกกลุ่มของทรัพย์สิน [Asset Group]")
             lkupGroup.Focus()
             Return False
@@ -541,6 +540,9 @@ Partial Public Class TRANSFER
                                 ' rollback below.
                                 Exit For
                             End Try
+                        Else
+                            success = True
+                            Continue For
                         End If
                         If success = True Then
                             countSuccess = countSuccess + 1
@@ -586,9 +588,12 @@ Partial Public Class TRANSFER
                             comm_delete.ExecuteNonQuery()
 
                         Catch ex As Exception
+                            success = False
                             g.sendError(ex.Message)
                         End Try
+                    End If
 
+                    If success = True Then
                         transac.Commit()
                         g.sendOK("การนำเข้าเสร็จสิ้น ทั้งหมด " & countSuccess.ToString & " รายการ")
                         lblProgress.Text = "การนำเข้าเสร็จสิ้น"
