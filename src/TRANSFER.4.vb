@@ -131,7 +131,7 @@ Partial Public Class TRANSFER
         insertCmd2.Parameters.AddWithValue("?P_ASSET_CODE", id)
         insertCmd2.Parameters.AddWithValue("?P_DEPRE_TYPE", depre_type)
         insertCmd2.Parameters.AddWithValue("?P_DEPRE_RATE", row("PERCENT_DEPRE").ToString.Trim)
-        If _depre_date = "" Then
+        If depre_date = "" Then
             insertCmd2.Parameters.AddWithValue("?P_DEPRE_DATE", DBNull.Value)
         Else
             insertCmd2.Parameters.AddWithValue("?P_DEPRE_DATE", g.dateConvert(depre_date))
@@ -157,11 +157,9 @@ Partial Public Class TRANSFER
                 insDepreHist.CommandType = CommandType.StoredProcedure
                 insDepreHist.Transaction = transac
                 insDepreHist.Parameters.AddWithValue("?P_ASSET_CODE", id)
-                insDepreHist.Parameters.AddWithValue("?P_BUY_DATE", g.dateConvert(row("INV_DATE").ToString.Trim))
+                insDepreHist.Parameters.AddWithValue("?P_BUY_DATE", If(row("INV_DATE").ToString.Trim = "", CObj(DBNull.Value), CObj(g.dateConvert(row("INV_DATE").ToString.Trim))))
                 insDepreHist.Parameters.AddWithValue("?P_INSTALL_DATE", DBNull.Value)
-                ' CAL_PRICE is read from tbxPrice on the form, so the box must hold this asset's
-                ' price while the loop runs.
-                insDepreHist.Parameters.AddWithValue("?P_CAL_PRICE", tbxPrice.Text)
+                insDepreHist.Parameters.AddWithValue("?P_CAL_PRICE", row("AMOUNT2").ToString.Trim.Replace(",", ""))
                 insDepreHist.Parameters.AddWithValue("?P_DEPRE_YEAR", tempDepreTable.Rows(i)("YEAR").ToString)
                 insDepreHist.Parameters.AddWithValue("?P_JAN", tempDepreTable.Rows(i)("JAN_DEPRE").ToString)
                 insDepreHist.Parameters.AddWithValue("?P_FEB", tempDepreTable.Rows(i)("FEB_DEPRE").ToString)
@@ -295,9 +293,9 @@ Partial Public Class TRANSFER
         insertCmd2.Parameters.AddWithValue("@P_ASSET_CODE", id)
         insertCmd2.Parameters.AddWithValue("@P_DEPRE_TYPE", depre_type)
         insertCmd2.Parameters.AddWithValue("@P_DEPRE_RATE", row("PERCENT_DEPRE").ToString.Trim)
-        ' Unlike the MySQL version, an empty _depre_date sends a fixed default date instead of
+        ' Unlike the MySQL version, an empty depre_date sends a fixed default date instead of
         ' NULL.
-        If _depre_date = "" Then
+        If depre_date = "" Then
             insertCmd2.Parameters.AddWithValue("@P_DEPRE_DATE", "2008-12-31")
         Else
             insertCmd2.Parameters.AddWithValue("@P_DEPRE_DATE", g.dateConvert(depre_date))
