@@ -150,9 +150,9 @@ Partial Public Class TRANSFER
                 comm3.Transaction = transac
 
                 comm3.Parameters.AddWithValue("?P_ASSET_CODE", newAssetCode)
-                comm3.Parameters.AddWithValue("?P_BUY_DATE", g.dateConvert(row.Item("INV_DATE").ToString.Trim))
+                comm3.Parameters.AddWithValue("?P_BUY_DATE", If(row.Item("INV_DATE").ToString.Trim = "", CObj(DBNull.Value), CObj(g.dateConvert(row.Item("INV_DATE").ToString.Trim))))
                 comm3.Parameters.AddWithValue("?P_INSTALL_DATE", DBNull.Value)
-                comm3.Parameters.AddWithValue("?P_CAL_PRICE", tbxPrice.Text)
+                comm3.Parameters.AddWithValue("?P_CAL_PRICE", row.Item("AMOUNT2").ToString.Trim.Replace(",", ""))
                 comm3.Parameters.AddWithValue("?P_DEPRE_YEAR", tempDepreTable.Rows.Item(i).Item("YEAR").ToString)
                 comm3.Parameters.AddWithValue("?P_JAN", tempDepreTable.Rows.Item(i).Item("JAN_DEPRE").ToString)
                 comm3.Parameters.AddWithValue("?P_FEB", tempDepreTable.Rows.Item(i).Item("FEB_DEPRE").ToString)
