@@ -300,9 +300,9 @@ Public Class generalClass
         End Select
 
 
-        ' A month outside 1 to 12 leaves the limit at 0, so only a day of 0 or less passes.
+        ' A month outside 1 to 12 leaves the limit at 0, so no day passes.
         ' Non-numeric parts make Convert.ToInt16 throw.
-        If Convert.ToInt16(tempDate) > monthOnType Then
+        If Convert.ToInt16(tempDate) > monthOnType OrElse Convert.ToInt16(tempDate) < 1 Then
             returnValue = False
         Else
             returnValue = True
@@ -547,8 +547,10 @@ Public Class generalClass
         Dim autoSelect As String
         Dim myHost As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(Environment.MachineName)
         Dim myIP As System.Net.IPAddress() = myHost.AddressList
-        ' Only the first address in the host entry is compared.
-        Dim myMCIP As String = myIP(0).ToString
+        ' Only the first IPv4 address in the host entry is compared, or the first address when
+        ' there is no IPv4 address.
+        Dim myIPv4 As System.Net.IPAddress = Array.Find(myIP, Function(a) a.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork)
+        Dim myMCIP As String = If(myIPv4 IsNot Nothing, myIPv4, myIP(0)).ToString
         Dim mathedip As New ArrayList 'Matched IP with the config list
         Dim configip As ArrayList
         Dim myIniFile As New IniFile(inipath)
