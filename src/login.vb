@@ -66,7 +66,7 @@ Public Class login
 
         datasource = ""
 
-        Dim ServerFound() As DataRow = serverTable.Select("DESCRIPTION = '" & lkupServer.EditValue & "'", "")
+        Dim ServerFound() As DataRow = serverTable.Select("DESCRIPTION = '" & Convert.ToString(lkupServer.EditValue).Replace("'", "''") & "'", "")
 
         If ServerFound.Length > 0 Then
             cmbServer.EditValue = ServerFound(0).Item("TYPE").ToString.Trim
@@ -153,7 +153,7 @@ Public Class login
                     mysqlServerReader.Close()
                     If login Then
                         mysqlServerCommand2 = mysqlServerLogin.CreateCommand
-                        mysqlServerCommand2.CommandText = "UPDATE ASSET_SYSTEM_USER SET LAST_LOGIN = CURDATE(), LOGIN_FLAG = '*' WHERE USER_ID = ?USER_ID"
+                        mysqlServerCommand2.CommandText = "UPDATE ASSET_SYSTEM_USER SET LAST_LOGIN = NOW(), LOGIN_FLAG = '*' WHERE USER_ID = ?USER_ID"
                         mysqlServerCommand2.Parameters.AddWithValue("?USER_ID", loginUserID)
                         mysqlServerCommand2.ExecuteNonQuery()
                     End If
@@ -198,7 +198,7 @@ Public Class login
 
     Private Sub tbxPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbxPassword.KeyDown
         If e.KeyCode = Windows.Forms.Keys.Enter Then
-            Call loadSetting()
+            Call btnLogin_Click(btnLogin, EventArgs.Empty)
         End If
     End Sub
 
