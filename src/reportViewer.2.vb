@@ -178,7 +178,7 @@ Public Class reportViewer
 
             ' Tables whose name contains "proc" in any case are qualified with the database and
             ' dbo schema, so "procAssets" in database "AssetDB" becomes "AssetDB.dbo.procAssets".
-            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 Then          '//Required for Stored Procedures
+            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 AndAlso Not myTable.Location.StartsWith(myConnectionInfo.DatabaseName & ".dbo.", StringComparison.OrdinalIgnoreCase) Then          '//Required for Stored Procedures
                 myTable.Location = myConnectionInfo.DatabaseName & ".dbo." & myTable.Location
             End If
 
@@ -215,10 +215,9 @@ Public Class reportViewer
 
         Dim ParamField As CrystalDecisions.Shared.ParameterFields
         ParamField = New CrystalDecisions.Shared.ParameterFields()
-        ' These arrays hold indexes 0 to 20, so the loop below can handle at most 21 parameter
-        ' rows.
-        Dim prf(20) As CrystalDecisions.Shared.ParameterField
-        Dim prv(20) As CrystalDecisions.Shared.ParameterDiscreteValue
+        ' These arrays hold one index for every parameter row.
+        Dim prf(paramTable.Rows.Count) As CrystalDecisions.Shared.ParameterField
+        Dim prv(paramTable.Rows.Count) As CrystalDecisions.Shared.ParameterDiscreteValue
         Dim chk As Integer = 0
         Dim itm As Integer
 
@@ -266,7 +265,7 @@ Public Class reportViewer
                     End If
                 End If
             ElseIf tmpCalPattern = "Number" Then
-                r = New Regex("[0-9]+")
+                r = New Regex("^\s*[0-9]+(\.[0-9]+)?\s*$")
                 If tmpValue <> "" Then
                     If r.IsMatch(tmpValue) Then
                         ' CInt drops leading zeros and rounds decimals, so "007" becomes "7".
@@ -294,10 +293,11 @@ Public Class reportViewer
             End If
 
             ' The range check runs only for Number and Currency, and only when at least one bound
-            ' is set. It applies Val to the raw text, so a blank bound or a blank value counts as
-            ' 0. With only FROM "5" set, every value above 5 fails against TO = 0.
+            ' is set. A blank bound is not checked, and a blank value counts as 0.
             If Not (paramTable.Rows(itm)("RANGE_VALID_FROM").ToString.Trim = "" And paramTable.Rows(itm)("RANGE_VALID_TO").ToString.Trim = "") AndAlso (tmpCalPattern = "Number" Or tmpCalPattern = "Currency") Then
-                If (Val(tmpValue) < Val(paramTable.Rows(itm)("RANGE_VALID_FROM").ToString.Trim) Or Val(tmpValue) > Val(paramTable.Rows(itm)("RANGE_VALID_TO").ToString.Trim)) Then
+                Dim numValue As Double
+                Double.TryParse(tmpValue, numValue)
+                If ((paramTable.Rows(itm)("RANGE_VALID_FROM").ToString.Trim <> "" AndAlso numValue < Val(paramTable.Rows(itm)("RANGE_VALID_FROM").ToString.Trim)) OrElse (paramTable.Rows(itm)("RANGE_VALID_TO").ToString.Trim <> "" AndAlso numValue > Val(paramTable.Rows(itm)("RANGE_VALID_TO").ToString.Trim))) Then
                     ReturnMsg = "กรุณากรอกค่า " & paramTable.Rows(itm)("PARAM_NAME").ToString & " ให้อยู่ในช่วงที่กำหนดคือ ตั้งแต่ " & paramTable.Rows(itm)("RANGE_VALID_FROM").ToString.Trim & " ถึง " & paramTable.Rows(itm)("RANGE_VALID_TO").ToString.Trim
                     Return Nothing
                 End If
