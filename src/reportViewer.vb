@@ -269,11 +269,11 @@ Public Class reportViewer
 
             ElseIf pattern = "Number" Then
 
-                Dim D As New System.Text.RegularExpressions.Regex("[0-9]+")
+                Dim D As New System.Text.RegularExpressions.Regex("^[0-9]+$")
+                Dim iValue As Integer
                 If fieldValue <> "" Then
-                    If D.IsMatch(fieldValue) Then
+                    If D.IsMatch(fieldValue) AndAlso Integer.TryParse(fieldValue, iValue) Then
                         ' This gives the number back in plain form, so "007" is sent as "7".
-                        Dim iValue As Integer = CInt(fieldValue)
                         tempValue = iValue.ToString.Trim
 
                     Else
@@ -305,12 +305,12 @@ Public Class reportViewer
 
             End If
             ' The range is checked only for Number and Currency, and only when at least one bound
-            ' is filled in. It is tested on the raw entry, and an empty bound reads as 0 through
-            ' Val.
+            ' is filled in. It is tested on the entry without thousands separators, and an empty
+            ' bound is not checked.
             If Not (paramTable.Rows(i)("RANGE_VALID_FROM").ToString.Trim = "" And paramTable.Rows(i)("RANGE_VALID_TO").ToString.Trim = "") Then
                 If pattern = "Number" Or pattern = "Currency" Then
-                    If Val(fieldValue) < Val(paramTable.Rows(i)("RANGE_VALID_FROM").ToString.Trim) Or
-                    Val(fieldValue) > Val(paramTable.Rows(i)("RANGE_VALID_TO").ToString.Trim) Then
+                    If (paramTable.Rows(i)("RANGE_VALID_FROM").ToString.Trim <> "" AndAlso Val(fieldValue.Replace(",", "")) < Val(paramTable.Rows(i)("RANGE_VALID_FROM").ToString.Trim)) Or
+                    (paramTable.Rows(i)("RANGE_VALID_TO").ToString.Trim <> "" AndAlso Val(fieldValue.Replace(",", "")) > Val(paramTable.Rows(i)("RANGE_VALID_TO").ToString.Trim)) Then
                         ReturnMsg = "กรุณากรอกค่า " & paramTable.Rows(i)("PARAM_NAME").ToString() _
                         & " ให้อยู่ในช่วงที่กำหนดคือ ตั้งแต่ " _
                         & paramTable.Rows(i)("RANGE_VALID_FROM").ToString.Trim _
