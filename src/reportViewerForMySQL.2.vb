@@ -208,9 +208,9 @@ Public Class reportViewerForMySQL
                     End If
                 End If
             ElseIf CalPattern = "Number" Then
-                ' This pattern is not anchored, so any value with at least one digit passes it,
-                ' and CInt then converts the whole string.
-                Dim regexOne As New Regex("[0-9]+")
+                ' This pattern is anchored, so the whole value must be a whole number before CInt
+                ' converts it.
+                Dim regexOne As New Regex("^\s*[-+]?[0-9]+\s*$")
                 If Not ParameterValue = "" Then
                     If regexOne.IsMatch(ParameterValue) Then
                         CRDefault = CInt(ParameterValue).ToString.Trim
@@ -220,13 +220,13 @@ Public Class reportViewerForMySQL
                     End If
                 End If
             ElseIf CalPattern = "Currency" Then
-                Dim regexOne As New Regex("\d+(\.\d{3})")
+                Dim regexOne As New Regex("^\s*[-+]?\d*\.?\d+\s*$")
                 If Not ParameterValue = "" Then
 
                     ' Val reads only the leading numeric part, and "n3" adds group separators and
                     ' three decimals. For example, "1234.5" gives "1,234.500" and "12abc" gives
                     ' "12.000".
-                    If regexOne.IsMatch(Val(ParameterValue).ToString("n3")) Then
+                    If regexOne.IsMatch(ParameterValue) Then
                         CRDefault = Val(ParameterValue).ToString("n3")
                     Else
                         ReturnMsg = "กรุณากรอกค่า " & paramTable.Rows(i)("PARAM_NAME").ToString & " ในรูปแบบตัวเลขเท่านั้น"
@@ -237,15 +237,16 @@ Public Class reportViewerForMySQL
                 CRDefault = ParameterValue.Trim
             End If
 
-            ' The range is checked only when at least one bound is given. An empty bound reads as
-            ' 0 through Val, so a range of "" to "100" means 0 to 100.
+            ' The range is checked only when at least one bound is given. An empty lower bound reads
+            ' as 0 through Val, so a range of "" to "100" means 0 to 100. An empty upper bound sets
+            ' no upper limit.
             If paramTable.Rows(i)("RANGE_VALID_FROM").ToString.Trim = "" And paramTable.Rows(i)("RANGE_VALID_TO").ToString.Trim = "" Then
 
             Else
                 If CalPattern = "Number" Or CalPattern = "Currency" Then
                     ' The check uses the raw value, not CRDefault, and applies only to Number and
                     ' Currency.
-                    If Val(ParameterValue) < Val(paramTable.Rows(i)("RANGE_VALID_FROM").ToString.Trim) Or Val(ParameterValue) > Val(paramTable.Rows(i)("RANGE_VALID_TO").ToString.Trim) Then
+                    If Val(ParameterValue) < Val(paramTable.Rows(i)("RANGE_VALID_FROM").ToString.Trim) Or (paramTable.Rows(i)("RANGE_VALID_TO").ToString.Trim <> "" AndAlso Val(ParameterValue) > Val(paramTable.Rows(i)("RANGE_VALID_TO").ToString.Trim)) Then
                         ReturnMsg = "กรุณากรอกค่า " & paramTable.Rows(i)("PARAM_NAME").ToString & " ให้อยู่ในช่วงที่กำหนดคือ ตั้งแต่ " & paramTable.Rows(i)("RANGE_VALID_FROM").ToString.Trim & " ถึง " & paramTable.Rows(i)("RANGE_VALID_TO").ToString.Trim
                         Return Nothing
                     End If
