@@ -209,8 +209,9 @@ Public Class reportViewerForMySQL
             ElseIf prmCalPattern = "Number" Then
                 DTPattern = New Regex("[0-9]+")
                 Dim valisInt As Integer
+                Dim valisDbl As Double
                 If prmVal <> "" Then
-                    If DTPattern.IsMatch(prmVal) Then
+                    If DTPattern.IsMatch(prmVal) AndAlso Double.TryParse(prmVal, valisDbl) AndAlso Math.Round(valisDbl) >= Integer.MinValue AndAlso Math.Round(valisDbl) <= Integer.MaxValue Then
                         ' The implicit string to Integer conversion drops leading zeros and rounds
                         ' decimals: "007" becomes "7", "3.6" becomes "4".
                         valisInt = prmVal
@@ -242,10 +243,11 @@ Public Class reportViewerForMySQL
 
             Else
                 If prmCalPattern = "Number" Or prmCalPattern = "Currency" Then
-                    ' Val reads the raw entry up to the first character it cannot parse, so
-                    ' "1,500" is read as 1; a blank bound reads as 0. Date and Text values are
+                    ' The entry is read as a whole number, so "1,500" is read as 1500; a blank
+                    ' entry reads as 0 and a blank bound is not checked. Date and Text values are
                     ' never range-checked.
-                    If Val(prmVal) < Val(paramTable.Rows(i).Item("RANGE_VALID_FROM").ToString.Trim) Or Val(prmVal) > Val(paramTable.Rows(i).Item("RANGE_VALID_TO").ToString.Trim) Then
+                    Dim rangeVal As Double = If(prmVal.Trim = "", 0, CDbl(prmVal))
+                    If (paramTable.Rows(i).Item("RANGE_VALID_FROM").ToString.Trim <> "" AndAlso rangeVal < Val(paramTable.Rows(i).Item("RANGE_VALID_FROM").ToString.Trim)) Or (paramTable.Rows(i).Item("RANGE_VALID_TO").ToString.Trim <> "" AndAlso rangeVal > Val(paramTable.Rows(i).Item("RANGE_VALID_TO").ToString.Trim)) Then
                         ReturnMsg = "กรุณากรอกค่า " & paramTable.Rows(i).Item("PARAM_NAME").ToString & " ให้อยู่ในช่วงที่กำหนดคือ ตั้งแต่ " & paramTable.Rows(i).Item("RANGE_VALID_FROM").ToString.Trim & " ถึง " & paramTable.Rows(i).Item("RANGE_VALID_TO").ToString.Trim
                         Return Nothing
                     End If
@@ -325,9 +327,10 @@ Public Class reportViewerForMySQL
             sqlDA.Fill(SelectedDataTable)
 
         Catch ex As Exception
-            ' Execution continues after an error, and the report is still bound to whatever rows
-            ' the table holds.
+            ' After an error the report is not bound, and View stops here.
             g.sendError(ex.Message)
+            Me.Cursor = Cursors.Default
+            Exit Sub
         Finally
             mysqlconn.Close()
         End Try
