@@ -14,7 +14,7 @@ Public Class AST03
             ' Table names containing "proc" in any case get their Location prefixed with the
             ' database from settings and the dbo schema, so stored-procedure sources run in that
             ' database.
-            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 Then _
+            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 AndAlso Not myTable.Location.StartsWith(myConnectionInfo.DatabaseName & ".dbo.", StringComparison.OrdinalIgnoreCase) Then _
             myTable.Location = myConnectionInfo.DatabaseName & ".dbo." & myTable.Location
 
             myTable.LogOnInfo.ConnectionInfo.ServerName = myConnectionInfo.ServerName
@@ -61,6 +61,10 @@ Public Class AST03
     Private Sub AST03_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Re-enables the main menu entry when this form closes.
         main.mnuAST03.Enabled = True
+        If ActiveReport IsNot Nothing Then
+            ActiveReport.Close()
+            ActiveReport.Dispose()
+        End If
     End Sub
 
     Private Sub AST03_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
