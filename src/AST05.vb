@@ -20,7 +20,7 @@ Public Class AST05
             ' Stored-procedure tables are qualified with the configured database, so "proc_list"
             ' becomes "<DatabaseName>.dbo.proc_list" and runs against the server set in settings
             ' rather than the database saved in the report.
-            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 Then
+            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 AndAlso Not myTable.Location.StartsWith(myConnectionInfo.DatabaseName + ".dbo.", StringComparison.OrdinalIgnoreCase) Then
                 myTable.Location = myConnectionInfo.DatabaseName + ".dbo." + myTable.Location
             End If
             myTable.LogOnInfo.ConnectionInfo.ServerName = myConnectionInfo.ServerName
@@ -69,6 +69,10 @@ Public Class AST05
     ''' </summary>
     Private Sub AST05_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         CType(main.mnuAST05, DevExpress.XtraBars.BarItem).Enabled = True
+        If ActiveReport IsNot Nothing Then
+            ActiveReport.Close()
+            ActiveReport.Dispose()
+        End If
     End Sub
 
     Private Sub AST05_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
