@@ -41,10 +41,10 @@ Public Class SP03
 
         If My.Settings.selectedServer.Trim = "SQL Server" Then
 
-            ' Open is outside the Try, so a connection failure is not caught here. Query errors
-            ' are caught, and the connection is still closed below.
-            _sqlconn.Open()
+            ' A connection failure and query errors are caught, and the connection is still
+            ' closed below.
             Try
+                _sqlconn.Open()
 
                 Dim sqlcmd As SqlClient.SqlCommand
                 sqlcmd = _sqlconn.CreateCommand()
@@ -70,6 +70,7 @@ Public Class SP03
 
             Catch ex As Exception
 
+                canReset = False
                 g.sendError(ex.Message)
 
             End Try
@@ -77,9 +78,9 @@ Public Class SP03
 
         Else
 
-            ' Same as the SQL Server branch: only an open failure escapes the Catch.
-            _mysqlconn.Open()
+            ' Same as the SQL Server branch.
             Try
+                _mysqlconn.Open()
                 Dim sqlcmd As MySql.Data.MySqlClient.MySqlCommand
                 sqlcmd = _mysqlconn.CreateCommand()
                 sqlcmd.CommandText = "SELECT USER_ID, LOGIN_FLAG FROM ASSET_SYSTEM_USER WHERE USER_ID = @USER_ID "
@@ -104,6 +105,7 @@ Public Class SP03
 
             Catch ex As Exception
 
+                canReset = False
                 g.sendError(ex.Message)
 
             End Try
@@ -123,8 +125,8 @@ Public Class SP03
             'update flag 
             If My.Settings.selectedServer.Trim = "SQL Server" Then
 
-                _sqlconn.Open()
                 Try
+                    _sqlconn.Open()
                     Dim sqlcmd As SqlClient.SqlCommand
                     sqlcmd = _sqlconn.CreateCommand()
                     ' NULL is what the lookup treats as not logged in.
@@ -141,8 +143,8 @@ Public Class SP03
 
             Else
 
-                _mysqlconn.Open()
                 Try
+                    _mysqlconn.Open()
                     Dim sqlcmd As MySql.Data.MySqlClient.MySqlCommand
                     sqlcmd = _mysqlconn.CreateCommand()
                     sqlcmd.CommandText = "UPDATE ASSET_SYSTEM_USER SET LOGIN_FLAG = NULL WHERE USER_ID = @USER_ID "
