@@ -285,7 +285,7 @@ Public Class generalClass
             feb = 28
         End If
 
-        ' A month outside 1 to 12 leaves intDay at 0, so any positive day gives False.
+        ' A month outside 1 to 12 leaves intDay at 0, so no day passes.
         Select Case strMonth
             Case "1", "3", "5", "7", "8", "10", "12"
                 intDay = 31
@@ -295,7 +295,7 @@ Public Class generalClass
                 intDay = 30
         End Select
 
-        If (Convert.ToInt16(strDatePart) > intDay) Then
+        If (Convert.ToInt16(strDatePart) > intDay) OrElse Convert.ToInt16(strDatePart) < 1 Then
             checkDate = False
         Else
             checkDate = True
@@ -575,11 +575,12 @@ Public Class generalClass
         Dim addr() As IPAddress
         Dim ipformat As String
 
-        ' Only the first address the resolver lists for this machine is compared. If that entry is
-        ' IPv6, no dotted IPv4 prefix can match.
+        ' Only the first IPv4 address the resolver lists for this machine is compared, or the first
+        ' address when there is no IPv4 address.
         hostip = Dns.GetHostEntry(Environment.MachineName)
         addr = hostip.AddressList
-        hoststr = addr(0).ToString
+        Dim addrIPv4 As IPAddress = Array.Find(addr, Function(a) a.AddressFamily = Sockets.AddressFamily.InterNetwork)
+        hoststr = If(addrIPv4 IsNot Nothing, addrIPv4, addr(0)).ToString
 
         ipaddress = New ArrayList()
         Dim conffile As New IniFile(inipath)
