@@ -366,9 +366,10 @@ Public Class MD02
             If resultValue = "0" Or (My.Settings.selectedServer.ToUpper = "MYSQL" And resultValue <> "") Then
                 ' Delete succeeds only when the stored procedure returns exactly 0. Any other
                 ' value is passed to sendError, and the form and grid are left as they are.
-                ' MySQL's codes go on to their messages below.
+                ' MySQL's codes go on to their messages below. After a caught exception the value
+                ' is empty and its message has been shown already.
                 success = True
-            Else
+            ElseIf resultValue <> "" Then
                 g.sendError(resultValue)
                 success = False
             End If
