@@ -296,10 +296,10 @@ Public Class MD03
 
         ' Only an output of "0" counts as a deletion; any other text is shown as an error. MySQL's
         ' codes go on to their messages below. After a caught exception resultMessage is still
-        ' empty and also lands here.
+        ' empty and its message has been shown already.
         If resultMessage = "0" Or (My.Settings.selectedServer.ToUpper = "MYSQL" And resultMessage <> "") Then
             result = True
-        Else
+        ElseIf resultMessage <> "" Then
             g.sendError(resultMessage)
             result = False
         End If
