@@ -68,7 +68,7 @@ Public Class AST05
     ''' Re-enables the menu item so this screen can be opened again.
     ''' </summary>
     Private Sub AST05_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        CType(main.mnuAST05, DevExpress.XtraBars.BarItem).Enabled = True
+        main.mnuAST05.Enabled = True
         If ActiveReport IsNot Nothing Then
             ActiveReport.Close()
             ActiveReport.Dispose()
