@@ -370,7 +370,6 @@ Public Class textboxSearchPFRF
     Private Sub GridView1_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles GridView1.FocusedRowChanged
         If GridControl1.IsFocused And Not DataUpdating Then
             If e.FocusedRowHandle <> DevExpress.XtraGrid.GridControl.InvalidRowHandle Then
-                Dim x As Boolean = GridView1.Columns.Contains(GridView1.Columns.ColumnByName(DBField))
                 popupTextbox.Text = GridView1.GetFocusedRowCellValue(DBField).ToString
             End If
         End If
