@@ -269,12 +269,10 @@ Public Class AM05
     ''' Shows the asset's responsible user and location by their IDs, for a chosen row and a typed code.
     ''' </summary>
     Private Sub showHolderAndLocation(ByVal respUserId As String, ByVal locationId As String)
-        If respUserId = "" Then
-            lblUserID.Text = "-"
-            lblUserName.Text = "-"
-        Else
-            lblUserID.Text = "-"
-            lblUserName.Text = "-"
+        ' An ID that is empty or missing from userTable shows "-".
+        lblUserID.Text = "-"
+        lblUserName.Text = "-"
+        If respUserId <> "" Then
             If userTable.Rows.Count > 0 Then
                 Dim dr() As DataRow
                 dr = userTable.Select("USER_ID = '" & respUserId & "'", "")
