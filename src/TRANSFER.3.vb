@@ -448,7 +448,7 @@ Partial Public Class TRANSFER
                             End Try
                         End If
 
-                        If transferComplete = True AndAlso assetInserted Then
+                        If assetInserted Then
                             countComplete = countComplete + 1
                             ProgressBarControl1.Increment(1)
                             ProgressBarControl1.Update()
