@@ -177,9 +177,9 @@ Public Class AST02
 #End Region
 
     Private Sub BtnViewReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewReport.Click
-        ' The mask only limits the shape to dd/MM/yyyy; an empty box still gets through it, so
-        ' emptiness is checked here.
-        If TbxStockDate.Text.Trim = "" Then
+        ' The mask only limits the shape to dd/MM/yyyy; an empty box or a day the month lacks
+        ' still gets through it, so both are checked here.
+        If TbxStockDate.Text.Trim = "" OrElse Not IsDate(DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim)) Then
             MessageBox.Show("กรุณากรอก [Stock Date]", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If

@@ -117,9 +117,9 @@ Public Class AST03
     End Sub
 
     Private Sub BtnViewReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewReport.Click
-        ' Only an empty date is refused here. The RegEx mask on TbxStockDate restricts typing to a
-        ' dd/mm/yyyy shape.
-        If TbxStockDate.Text.Trim = "" Then
+        ' An empty date, or one that does not exist such as 31/04, is refused here. The RegEx mask
+        ' on TbxStockDate restricts typing to a dd/mm/yyyy shape.
+        If TbxStockDate.Text.Trim = "" OrElse Not IsDate(DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim)) Then
             MessageBox.Show("กรุณากรอก [Stock Date]", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -130,8 +130,7 @@ Public Class AST03
         AddParameterWithValue("@ASSET_TYPE", IIf(lkupType.EditValue = "", "0", lkupType.EditValue))
         AddParameterWithValue("@DEP_CODE", IIf(lkupLocation.EditValue = "", "0", lkupLocation.EditValue))
         AddParameterWithValue("@STOCK_DATE", DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim))
-        ' @P_DEPRE_YEAR is the calendar year of the converted stock date. CDate throws if the
-        ' converted text is not a valid date.
+        ' @P_DEPRE_YEAR is the calendar year of the converted stock date.
         AddParameterWithValue("@P_DEPRE_YEAR", Year(CDate(DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim))))
         ViewReport()
     End Sub

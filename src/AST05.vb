@@ -138,7 +138,7 @@ Public Class AST05
 
     Private Sub BtnViewReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewReport.Click
         ' Both date parameters come from this field, so the report cannot run without it.
-        If TbxStockDate.Text.Trim = "" Then
+        If TbxStockDate.Text.Trim = "" OrElse Not IsDate(DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim)) Then
             MessageBox.Show("กรุณากรอก [Stock Date]", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If

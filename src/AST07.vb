@@ -163,7 +163,7 @@ Public Class AST07
     End Sub
     Private Sub BtnViewReport_Click(sender As System.Object, e As System.EventArgs) Handles BtnViewReport.Click
         ' เรียกรายงาน
-        If Me.TbxStockDate.Text.Trim = "" Then
+        If Me.TbxStockDate.Text.Trim = "" OrElse Not IsDate(DateFunction.ThDate2DBDate(Me.TbxStockDate.Text.Trim)) Then
             ' Only emptiness is checked here. The editor mask limits the format to dd/mm/yyyy
             ' digits.
             MessageBox.Show("กรุณากรอก [Stock Date]", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -127,7 +127,7 @@ Public Class AST08
     Private Sub BtnViewReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewReport.Click
         ' This is the only date check here. The edit mask limits the input to a dd/MM/yyyy
         ' pattern.
-        If TbxStockDate.Text.Trim = "" Then
+        If TbxStockDate.Text.Trim = "" OrElse Not IsDate(DateFunction.ThDate2DBDate(TbxStockDate.Text.Trim)) Then
             MessageBox.Show("กรุณากรอก [Stock Date]", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Else

@@ -48,7 +48,7 @@ Public Class SqlServerScreensTests
     End Sub
 
     ''' <summary>After a MariaDB login the stock reports open with their SQL Server look-ups reported, and View hands
-    ''' the report the four parameters of the last click only.</summary>
+    ''' the report the four parameters of the last click only; a date that does not exist is refused.</summary>
     <Fact>
     Public Sub StockReportGetsTheParametersOfTheLastView()
         Login()
@@ -62,6 +62,10 @@ Public Class SqlServerScreensTests
         Assert.Equal({"@ASSET_TYPE=0", "@DEP_CODE=0", "@STOCK_DATE=2025-12-31", "@P_DEPRE_YEAR=2025"}, sent)
         Assert.IsType(Of AST05_Report)(f.CrystalReportViewer1.ReportSource)
         Assert.Equal(2, Messages.Count)
+        ' a day the month lacks is refused like an empty date
+        f.TbxStockDate.Text = "31/04/2024"
+        f.BtnViewReport.PerformClick()
+        Assert.Equal("กรุณากรอก [Stock Date]", LastMessage())
     End Sub
 
     <Fact>
