@@ -509,6 +509,37 @@ Partial Public Class AM03
 
             sqlconn.Close()
 
+        Else
+            ' MySQL
+            mysqlconn.Open()
+            Dim trans As MySql.Data.MySqlClient.MySqlTransaction
+            trans = mysqlconn.BeginTransaction()
+            Dim cmd As MySql.Data.MySqlClient.MySqlCommand
+
+            Try
+                cmd = mysqlconn.CreateCommand
+                With cmd
+                    .CommandText = "SPECIAL_DEPRE_PROCESS"
+                    .CommandType = CommandType.StoredProcedure
+                    .Transaction = trans
+                    .Parameters.AddWithValue("?P_ASSET_CODE", tbxAssetCode.Text)
+                    .Parameters.AddWithValue("?P_USER_ID", My.Settings.loginUser)
+                    .Parameters.Add("?P_OUTPUT_MSG", MySql.Data.MySqlClient.MySqlDbType.VarChar, 1024)
+                    .Parameters.Item("?P_OUTPUT_MSG").Direction = ParameterDirection.Output
+                    .ExecuteNonQuery()
+                    trans.Commit()
+                    exists = True
+                    outputStr = .Parameters.Item("?P_OUTPUT_MSG").Value.ToString
+                End With
+
+            Catch ex As Exception
+                trans.Rollback()
+                exists = False
+                g.sendError(ex.Message)
+            End Try
+
+            mysqlconn.Close()
+
         End If
 
         If exists Then

@@ -40,7 +40,7 @@ Public Class DepreciationTests
     End Sub
 
     <Fact>
-    Public Sub RollbackUndoesExactlyTheLastMonth()
+    Public Sub RollbackUndoesExactlyTheLastMonthAndProcessPostsItAgain()
         Posted("A001", 2023, "2023-12-31", "MAR_DEPRE, APR_DEPRE, MAY_DEPRE, JUN_DEPRE, JUL_DEPRE, AUG_DEPRE, SEP_DEPRE, OCT_DEPRE, NOV_DEPRE, DEC_DEPRE", 200D)
         Posted("A001", 2024, "2024-02-29", "JAN_DEPRE, FEB_DEPRE", 200D)
         Dim f = OpenAM03("A001")
@@ -50,6 +50,11 @@ Public Class DepreciationTests
         Assert.Equal(2000D, History("A001", 2023)(12))
         Assert.Equal("2200.00 2024-01-31", Scalar("SELECT CONCAT(DEPRE_TOTAL, ' ', DEPRE_DATE) FROM ASSET_DEPRE_INFO WHERE ASSET_CODE = 'A001'"))
         Assert.Equal("31/01/2024", f.tbxDepreDate.Text)
+        f.btnProcess.PerformClick()
+        Pump()
+        Assert.Equal("ทรัพย์สินรหัส A001 ประมวลผลค่าเสื่อมราคาเดือน 02/2024 จำนวน 200.00 เรียบร้อย", LastMessage())
+        Assert.Equal(200D, History("A001", 2024)(1))
+        Assert.Equal("29/02/2024", f.tbxDepreDate.Text)
     End Sub
 
     <Fact>
