@@ -57,7 +57,7 @@ Partial Public Class TRANSFER
         _server = objIniFile.GetString("SETTING", "SERVER", "dbserver.example")
         _database = objIniFile.GetString("SETTING", "DATABASE", "LORROZA_AS4")
         _user = objIniFile.GetString("SETTING", "USER", "sa")
-        _password = "YOUR_PASSWORD"
+        _password = objIniFile.GetString("SETTING", "PASSWORD", "YOUR_PASSWORD")
         sqlconn2.ConnectionString = "workstation id=" & _server & ";packet size=4096;user id=" & _user & _
                 ";Password=" & _password & ";data source=" & _server & ";persist security info=False;initial catalog=" & _database
         ' The current register's connection follows My.Settings.selectedServer: "SQL Server" uses
@@ -182,8 +182,9 @@ Partial Public Class TRANSFER
         tbxBuyDate.Text = GridView1.GetFocusedRowCellValue("INV_DATE").ToString
         tbxVendor.Text = GridView1.GetFocusedRowCellValue("VNAME").ToString
         tbxObjectName.Text = GridView1.GetFocusedRowCellValue("OBJECT_NAME").ToString
-        ' A quantity of 0 is shown as 1.
-        tbxQty.Text = CInt(GridView1.GetFocusedRowCellValue("OBJECT_QTY").ToString)
+        ' A blank quantity or 0 is shown as 1.
+        tbxQty.Text = GridView1.GetFocusedRowCellValue("OBJECT_QTY").ToString
+        If tbxQty.Text <> "" Then tbxQty.Text = CInt(tbxQty.Text)
         If tbxQty.Text = "0" Or tbxQty.Text = "" Then
             tbxQty.Text = "1"
         End If

@@ -47,11 +47,11 @@ Partial Public Class TRANSFER
         _server = objIniFile.GetString("SETTING", "SERVER", "dbserver.example")
         _database = objIniFile.GetString("SETTING", "DATABASE", "OLD_ASSET_DB")
         _user = objIniFile.GetString("SETTING", "USER", "sa")
-        _password = "<password>"
+        _password = objIniFile.GetString("SETTING", "PASSWORD", "<password>")
 
         ' This is the legacy database, always SQL Server, whatever selectedServer says. Server,
-        ' database and user come from the ini file with fallbacks. persist security info=False
-        ' keeps the password out of ConnectionString once the connection is open.
+        ' database, user and password come from the ini file with fallbacks. persist security
+        ' info=False keeps the password out of ConnectionString once the connection is open.
         sqlconn2.ConnectionString = "workstation id=" & _server & ";packet size=4096;user id=" & _user & ";Password=" & _password & ";data source=" & _server & ";persist security info=False;initial catalog=" & _database
 
         ' Only one of the two connections for the current database is configured, matching
@@ -182,8 +182,9 @@ Partial Public Class TRANSFER
         tbxVendor.Text = GridView1.GetFocusedRowCellValue("VNAME").ToString
         tbxObjectName.Text = GridView1.GetFocusedRowCellValue("OBJECT_NAME").ToString
         ' CInt rounds a fractional quantity to the nearest even whole number, so 2.5 becomes 2. A
-        ' zero quantity is shown as 1.
-        tbxQty.Text = CInt(GridView1.GetFocusedRowCellValue("OBJECT_QTY").ToString)
+        ' blank or zero quantity is shown as 1.
+        tbxQty.Text = GridView1.GetFocusedRowCellValue("OBJECT_QTY").ToString
+        If tbxQty.Text <> "" Then tbxQty.Text = CInt(tbxQty.Text)
         If (tbxQty.Text = "0") Or (tbxQty.Text = "") Then
             tbxQty.Text = "1"
         End If

@@ -411,7 +411,8 @@ Partial Public Class TRANSFER
                     For Each row As DataRow In oldAssetTable.Rows
                         assetNo = row("ASSET_NO").ToString
                         isTranfer = row("ACODE").ToString
-                        Dim rows2() As DataRow = dtGroup.Select("GROUP_NAME_THA = '" + groupName + "'", "")
+                        groupName = row("OBJECT_NAME").ToString.Trim
+                        Dim rows2() As DataRow = dtGroup.Select("GROUP_NAME_THA = '" + groupName.Replace("'", "''") + "'", "")
 
                         ' Several groups can share a Thai name. The one whose TYPE_ID matches the
                         ' asset type is taken, and the last match wins.

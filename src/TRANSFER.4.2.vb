@@ -509,7 +509,8 @@ Partial Public Class TRANSFER
                     For Each row As DataRow In oldAssetTable.Rows
                         oldAssetNo = row.Item("ASSET_NO").ToString
                         oldAssetCode = row.Item("ACODE").ToString
-                        foundRows = newGroupTable.Select("GROUP_NAME_THA = '" & oldProduct & "'", "")
+                        oldProduct = row.Item("OBJECT_NAME").ToString.Trim
+                        foundRows = newGroupTable.Select("GROUP_NAME_THA = '" & oldProduct.Replace("'", "''") & "'", "")
                         ' When several groups share a name, the one whose TYPE_ID matches the
                         ' asset's type is used. If more than one matches, the last match wins.
                         If foundRows.Length > 1 Then
