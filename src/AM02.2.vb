@@ -219,7 +219,8 @@ Public Class AM02
         initialData()
         Me.Icon = main.Icon
 
-        loadTotalRecord()
+        ' loadTotalRecord and initialData have only a SQL Server branch.
+        If My.Settings.selectedServer = "SQL Server" Then loadTotalRecord()
     End Sub
 
     Private Sub btnProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcess.Click
